@@ -1,0 +1,56 @@
+Partial Class FormGestionePagineLibro
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents UtilitàToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EsciToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LibriBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents LibroInUsoDataSet As CreaLibro.LibroInUsoDataSet
+    Friend WithEvents LibriTableAdapter As CreaLibro.LibroInUsoDataSetTableAdapters.libriTableAdapter
+    Friend WithEvents TableAdapterManager As CreaLibro.LibroInUsoDataSetTableAdapters.TableAdapterManager
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageGestionePagine As System.Windows.Forms.TabPage
+    Friend WithEvents ButtonEliminaPagina As System.Windows.Forms.Button
+    Friend WithEvents ButtonModificaPagina As System.Windows.Forms.Button
+    Friend WithEvents ButtonNuovaPagina As System.Windows.Forms.Button
+    Friend WithEvents LibroDataGridView As System.Windows.Forms.DataGridView
+    Friend WithEvents Titolo_libroLabel1 As System.Windows.Forms.Label
+    Friend WithEvents TabPageRiordinaPagine As System.Windows.Forms.TabPage
+    Friend WithEvents ButtonGiu As System.Windows.Forms.Button
+    Friend WithEvents ButtonSu As System.Windows.Forms.Button
+    Friend WithEvents LibriDataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents NumeropaginaDataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TestopaginaDataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ImmagineDataGridViewImageColumn1 As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents RigeneraLibroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ButtonEllisse As System.Windows.Forms.Button
+    Friend WithEvents ButtonRettangolo As System.Windows.Forms.Button
+    Friend WithEvents ButtonGomma As System.Windows.Forms.Button
+    Friend WithEvents ButtonLineaCurva As System.Windows.Forms.Button
+    Friend WithEvents ButtonLinea As System.Windows.Forms.Button
+    Friend WithEvents ButtonFill As System.Windows.Forms.Button
+    Friend WithEvents ButtonCatturaColore As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ButtonSelezioneLazo As System.Windows.Forms.Button
+    Friend WithEvents ButtonFontGrafico As System.Windows.Forms.Button
+    Friend WithEvents ButtonInserisciTestoGrafico As System.Windows.Forms.Button
+    Friend WithEvents HScrollBarSpessore As System.Windows.Forms.HScrollBar
+    Friend WithEvents ButtonMatita As System.Windows.Forms.Button
+    Friend WithEvents GestioneLibriDataSet As CreaLibro.GestioneLibriDataSet
+    Friend WithEvents Elenco_libriBindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents Elenco_libriTableAdapter As CreaLibro.GestioneLibriDataSetTableAdapters.elenco_libriTableAdapter
+    Friend WithEvents TableAdapterManager1 As CreaLibro.GestioneLibriDataSetTableAdapters.TableAdapterManager
+    Friend WithEvents ButtonModificaTestoPagina As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents NumeropaginaDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TestopaginaDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ImmagineDataGridViewImageColumn As System.Windows.Forms.DataGridViewImageColumn
+    Friend WithEvents ColonnaSuono As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents video As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents ButtonAnnullaModifiche As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TabPagePaginaLibro As System.Windows.Forms.TabPage
+    Friend WithEvents TableLayoutPanelImmagineLibro As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents AxImageKitPaginaLibro As AxIMAGEKIT7Lib.AxImageKit
+End Class
