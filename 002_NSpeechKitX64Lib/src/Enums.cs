@@ -265,7 +265,7 @@ namespace NSpeechKitX64Lib {
     }
 
     /// <summary>
-    /// Numeric property ids running without gaps from 1 to 0x2b. CNPAudioFormat takes a
+    /// Numeric property ids running without gaps from 1 to 0x2c. CNPAudioFormat takes a
     /// ChantAudioFormat value.
     /// </summary>
     public enum ChantNumberProperty {
@@ -311,7 +311,8 @@ namespace NSpeechKitX64Lib {
         CNPSilence = 40,
         CNPMaxLexicons = 0x29,
         CNPNativeAPI = 0x2a,
-        CNPEnergyLevel = 0x2b
+        CNPEnergyLevel = 0x2b,
+        CNPEventType = 0x2c
     }
 
     /// <summary>
@@ -424,5 +425,21 @@ namespace NSpeechKitX64Lib {
         CRFSelectSystemMenuItem,
         CRFSetFocus,
         CRFSynthesizeText
+    }
+
+    /// <summary>
+    /// Resource lists counted and removed by kind. CSRTTSEvent is the queue of text-to-speech events.
+    /// </summary>
+    public enum ChantSpeechResource {
+        CSRTTSEvent = 1
+    }
+
+    /// <summary>
+    /// Text property ids. CSPEngine names the engine; the two keys are licence fields.
+    /// </summary>
+    public enum ChantStringProperty {
+        CSPApplicationAccessKey = 1,
+        CSPEngine = 2,
+        CSPUserAccessKey = 3
     }
 }

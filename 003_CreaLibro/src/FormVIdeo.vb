@@ -252,6 +252,38 @@ Public Class FormVideo
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Builds the graph for NomeFileVideo, shows its video in PictureBoxVideo and starts it.
+    ''' </summary>
+    Private Sub PlayMedia()
+        Dim hr As Integer = 0
+        Try
+            Me.graphBuilder = CType(New FilterGraph, IGraphBuilder)
+            hr = Me.graphBuilder.RenderFile(ModuloImpostazioni.NomeFileVideo, Nothing)
+            DsError.ThrowExceptionForHR(hr)
+            Me.mediaControl = CType(Me.graphBuilder, IMediaControl)
+            Me.mediaEventEx = CType(Me.graphBuilder, IMediaEventEx)
+            Me.mediaSeeking = CType(Me.graphBuilder, IMediaSeeking)
+            Me.mediaPosition = CType(Me.graphBuilder, IMediaPosition)
+            Me.videoWindow = CType(Me.graphBuilder, IVideoWindow)
+            Me.basicVideo = CType(Me.graphBuilder, IBasicVideo)
+            Me.basicAudio = CType(Me.graphBuilder, IBasicAudio)
+            Me.frameStep = CType(Me.graphBuilder, IVideoFrameStep)
+            hr = Me.mediaEventEx.SetNotifyWindow(Me.Handle, WMGraphNotify, IntPtr.Zero)
+            DsError.ThrowExceptionForHR(hr)
+            hr = Me.videoWindow.put_Owner(PictureBoxVideo.Handle)
+            DsError.ThrowExceptionForHR(hr)
+            hr = Me.basicVideo.GetVideoSize(LarghezzaVideo, AltezzaVideo)
+            Me.TimerDimensioneVideo.Start()
+            hr = Me.mediaControl.Run()
+            DsError.ThrowExceptionForHR(hr)
+            StatoCorrente = PlayState.Running
+            ButtonPlay.BackgroundImage = ImageList1.Images(0)
+        Catch ex As Exception
+            MsgBox("Errore " & ex.Message, MsgBoxStyle.Critical, "Errore")
+        End Try
+    End Sub
+
     ' ********************************************************************************
     ' *   GESTIONE DEI PULSANTI
     ' ********************************************************************************
