@@ -8,8 +8,8 @@ Module ModuloImpostazioni
     Public NomeCartellaDataBaseBibliotecaUtente As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\CreaLibro\Biblioteca\"
     Public NomeFileBiblioteca As String = NomeCartellaDataBaseBibliotecaUtente & "libri.mdb"
     Public NomeCartellaCopertine As String = NomeCartellaDataBaseBibliotecaUtente & "copertine\"
-    Public NomeCartellaImmaginiLibreria As String = My.Application.Info.DirectoryPath & "\immagini\libreria\"
-    Public NomeCartellaImmaginiSfondo As String = My.Application.Info.DirectoryPath & "\immagini\sfondi\"
+    Public NomeCartellaImmaginiLibreria As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "immagini", "libreria") & IO.Path.DirectorySeparatorChar
+    Public NomeCartellaImmaginiSfondo As String = IO.Path.Combine(My.Application.Info.DirectoryPath, "immagini", "sfondi") & IO.Path.DirectorySeparatorChar
     Public NomeCartellaTemporanea As String = IO.Path.GetTempPath()
     ' The book description that the reading room's movie reads, beside the movie in the program folder.
     Public NomeFileXML As String = My.Application.Info.DirectoryPath & "\libro.xml"
