@@ -110,8 +110,9 @@ Public Class gCursor
         Dim ConImmagine As Boolean = gType <> eType.Text AndAlso gShowImageBox AndAlso gImage IsNot Nothing
         Dim IB As Size = If(ConImmagine, gImageBox, Size.Empty)
         Dim Interno As Integer = Math.Max(TB.Width, IB.Width)
-        ' A cursor file keeps each side in one byte, so the bitmap is at most 256 square.
-        Dim Bmp As New Bitmap(Math.Min(Interno + 2 * M, 256), Math.Min(TB.Height + IB.Height + If(ConImmagine, 4, 0) + 2 * M, 256), PixelFormat.Format32bppArgb)
+        ' A cursor file keeps each side in one byte, so the bitmap is at most 256 square; Mono's
+        ' cursors need a width that is a multiple of 8.
+        Dim Bmp As New Bitmap(Math.Min(((Interno + 2 * M + 7) \ 8) * 8, 256), Math.Min(TB.Height + IB.Height + If(ConImmagine, 4, 0) + 2 * M, 256), PixelFormat.Format32bppArgb)
         Using G As Graphics = Graphics.FromImage(Bmp)
             G.Clear(If(gBlackBitBack, Color.FromArgb(0, 0, 0, 0), Color.Transparent))
             G.SmoothingMode = SmoothingMode.AntiAlias

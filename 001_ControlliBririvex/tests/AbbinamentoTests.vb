@@ -1,0 +1,99 @@
+''' <summary>
+''' Both matching controls with three words: the first fixed slot is matched once with a wrong word
+''' (Risposta False) and then with its own (Risposta True), by a real mouse drag (xdotool) and by
+''' each scanning mode driven as a host drives it.
+''' </summary>
+<Collection("Schermo")>
+Public Class AbbinamentoTests
+    Private Risposte As New List(Of Boolean)
+
+    ''' <summary>A shown form at 0,0 holding the control, started in mode Modo.</summary>
+    Private Function Ospita(ByVal Verticale As Boolean, ByVal Modo As Integer) As Form
+        Dim F As New Form With {.StartPosition = FormStartPosition.Manual, .Location = Point.Empty, .ClientSize = New Size(820, 560)}
+        Dim C As Object
+        If Verticale Then
+            Dim V As New ControlliBririvex.AbbinaLabelVerticale
+            AddHandler V.Risposta, AddressOf Risposte.Add
+            For I As Integer = 0 To 2
+                V.ValoreTesto(I, 0) = "domanda " & I
+                V.ValoreTesto(I, 1) = "parola" & I
+            Next
+            C = V
+        Else
+            Dim A As New ControlliBririvex.ControlloAbbinaImmagineTesto
+            AddHandler A.Risposta, AddressOf Risposte.Add
+            For I As Integer = 0 To 2
+                A.ValoreTesto(I) = "parola" & I
+            Next
+            C = A
+        End If
+        C.NumeroEtichetteVisibili = 3
+        C.TipoInput = Modo
+        C.TempoScansione = 1
+        F.Controls.Add(C)
+        F.Show()
+        Application.DoEvents()
+        C.AvviaEsercizio()
+        Application.DoEvents()
+        Return F
+    End Function
+
+    ''' <summary>The index of the first visible mobile label whose text does or does not equal Parola.</summary>
+    Private Shared Function Mobile(ByVal C As Control, ByVal Parola As String, ByVal Uguale As Boolean) As Integer
+        For I As Integer = 0 To 2
+            If (C.Controls("LabelMobile" & I).Text = Parola) = Uguale Then Return I
+        Next
+        Return -1
+    End Function
+
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub TrascinareConIlMouse(ByVal Verticale As Boolean)
+        Using F As Form = Ospita(Verticale, 0)
+            Dim C As Control = F.Controls(0)
+            Dim Ferma As Control = C.Controls("LabelFerma0")
+            For Each Uguale As Boolean In {False, True}
+                Dim Da As Point = C.Controls("LabelMobile" & Mobile(C, Ferma.Tag, Uguale)).PointToScreen(New Point(20, 20))
+                Dim A As Point = Ferma.PointToScreen(New Point(30, 20))
+                Dim Atteso As Integer = Risposte.Count + 1
+                Using Mouse As Process = Process.Start("xdotool", String.Format("mousemove {0} {1} mousedown 1 sleep 0.3 mousemove {2} {3} sleep 0.3 mousemove {4} {5} sleep 0.3 mouseup 1", Da.X, Da.Y, (Da.X + A.X) \ 2, (Da.Y + A.Y) \ 2, A.X, A.Y))
+                    Dim Limite As Date = Now.AddSeconds(10)
+                    While Risposte.Count < Atteso AndAlso Now < Limite
+                        Application.DoEvents()
+                        Threading.Thread.Sleep(10)
+                    End While
+                    Mouse.WaitForExit()
+                End Using
+            Next
+            Assert.Equal(New Boolean() {False, True}, Risposte)
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData(False, 1)>
+    <InlineData(False, 2)>
+    <InlineData(False, 3)>
+    <InlineData(True, 1)>
+    <InlineData(True, 2)>
+    <InlineData(True, 3)>
+    Public Sub ScansioneEConferma(ByVal Verticale As Boolean, ByVal Modo As Integer)
+        Using F As Form = Ospita(Verticale, Modo)
+            Dim C As Object = F.Controls(0)
+            Dim Parola As String = C.Controls("LabelFerma0").Tag
+            For Each Uguale As Boolean In {False, True}
+                ' Keyboard mode steps up, two-switch mode steps down, one-switch mode waits for the timer.
+                Dim Limite As Date = Now.AddSeconds(10)
+                While C.PulsanteMobileConfermato <> Mobile(C, Parola, Uguale) AndAlso Now < Limite
+                    If Modo = 1 Then C.CasellaSu()
+                    If Modo = 2 Then C.CasellaGiu()
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(10)
+                End While
+                C.ConfermaAbbinamento()
+            Next
+            Assert.Equal(New Boolean() {False, True}, Risposte)
+            Assert.False(C.Controls("LabelMobile" & C.PulsanteMobileConfermato).Visible)
+        End Using
+    End Sub
+End Class
