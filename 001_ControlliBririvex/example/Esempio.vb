@@ -63,6 +63,8 @@ Module Esempio
     Sub Risposta(ByVal Nome As String, ByVal Esattezza As Boolean)
         Console.WriteLine(Nome & " Risposta " & Esattezza)
         If Esattezza Then Giuste += 1
+        ' A scan over a finished exercise would find no visible word and never end.
+        If Giuste = 3 Then Immagini.DisattivaScansioneAutomatica()
         If Giuste = 6 Then Finestra.Close()
     End Sub
 

@@ -99,11 +99,11 @@ Public Class FormBiblioteca
     Private Sub RegistraEventi()
 
         'qta voce manda evento al form quando il player fa qualcosa
-        VoceChantTTS.RegisterCallback(ChantCallback.CHANT_PREPARATION_PERCENT_EVENT)
+        VoceChantTTS.RegisterCallback(ChantCallback.CCTTSProgress)
         'quando il playback inizia
-        VoceChantTTS.RegisterCallback(ChantCallback.CHANT_STARTED_PLAYING_EVENT)
+        VoceChantTTS.RegisterCallback(ChantCallback.CCTTSStarted)
         'quando il playback finisce
-        VoceChantTTS.RegisterCallback(ChantCallback.CHANT_FINISHED_PLAYING_EVENT)
+        VoceChantTTS.RegisterCallback(ChantCallback.CCTTSDone)
     End Sub
     Private Sub FormBiblioteca_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
@@ -134,15 +134,15 @@ Public Class FormBiblioteca
 
         VoceChantTTS = New NChantTTS(Me)
 
-        VoceChantTTS.SetStringProperty(ChantStringProperty.CHANT_USER_ACCESS_KEY, "YOUR_CHANT_USER_ACCESS_KEY")
-        VoceChantTTS.SetStringProperty(ChantStringProperty.CHANT_APPLICATION_ACCESS_KEY, "YOUR_CHANT_APPLICATION_ACCESS_KEY")
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPUserAccessKey, "YOUR_CHANT_USER_ACCESS_KEY")
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPApplicationAccessKey, "YOUR_CHANT_APPLICATION_ACCESS_KEY")
 
         NomeVoce = VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce)
-        VoceChantTTS.SetStringProperty(ChantStringProperty.CHANT_CHANT_ENGINE, NomeVoce.Engine)
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, NomeVoce.Engine)
 
         'qui imposto anche tutte le proprietà della voce TTS, velocità , volume ecc.
-        VoceChantTTS.SetNumberProperty(ChantNumberProperty.CHANT_SPEECH_RATE_CHANGE_PROPERTY, My.Settings.VelocitaVoce)
-        VoceChantTTS.SetNumberProperty(ChantNumberProperty.CHANT_SPEECH_VOLUME_CHANGE_PROPERTY, My.Settings.VolumeVoce)
+        VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPSpeed, My.Settings.VelocitaVoce)
+        VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPVolume, My.Settings.VolumeVoce)
 
         'registro gli eventi della voce chant
         RegistraEventi()

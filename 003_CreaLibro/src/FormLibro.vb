@@ -266,12 +266,12 @@ Public Class FormLibro
         ControlloTastiera = New HookKeyboard
         ControlloMouse = New HookMouse
         VoceChantTTS = New NChantTTS(Me)
-        VoceChantTTS.SetStringProperty(ChantStringProperty.ChantSpeechKitPassword, "YOUR-SPEECHKIT-PASSWORD")
-        VoceChantTTS.SetStringProperty(ChantStringProperty.ChantWavPassword, "YOUR-WAV-PASSWORD")
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPUserAccessKey, "YOUR-SPEECHKIT-PASSWORD")
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPApplicationAccessKey, "YOUR-WAV-PASSWORD")
         Dim ScegliVoceSetting As NChantTTSEngine = VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce)
-        VoceChantTTS.SetStringProperty(ChantStringProperty.ChantActivatedEngine, ScegliVoceSetting.Engine)
-        VoceChantTTS.SetNumberProperty(ChantNumberProperty.ChantSpeakingSpeed, My.Settings.VelocitaVoce)
-        VoceChantTTS.SetNumberProperty(ChantNumberProperty.ChantVolume, My.Settings.VolumeVoce)
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, ScegliVoceSetting.Engine)
+        VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPSpeed, My.Settings.VelocitaVoce)
+        VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPVolume, My.Settings.VolumeVoce)
 
         ' Must run after VoceChantTTS is created, because VoceChantTTS_HasEvent relies on these
         ' callbacks.
@@ -720,11 +720,11 @@ Public Class FormLibro
         End If
     End Sub
     Private Sub RegistraEventi()
-        VoceChantTTS.RegisterCallback(ChantCallback.ChantSpeakEnd)
-        VoceChantTTS.RegisterCallback(ChantCallback.ChantRuntimeError)
-        VoceChantTTS.RegisterCallback(ChantCallback.ChantPlaybackStopped)
-        VoceChantTTS.RegisterCallback(ChantCallback.ChantSpeakStart)
-        VoceChantTTS.RegisterCallback(ChantCallback.ChantWordStart)
+        VoceChantTTS.RegisterCallback(ChantCallback.CCTTSDone)
+        VoceChantTTS.RegisterCallback(ChantCallback.CCAPIError)
+        VoceChantTTS.RegisterCallback(ChantCallback.CCDAudioStop)
+        VoceChantTTS.RegisterCallback(ChantCallback.CCTTSStarted)
+        VoceChantTTS.RegisterCallback(ChantCallback.CCTTSWordPosition)
     End Sub
     Dim LineaPosizioneCaret As Integer = 0
     Dim QuanteRighePerScroll As Integer = 0
@@ -741,7 +741,7 @@ Public Class FormLibro
         Dim LunghezzaTesto As Integer
         Dim Indice As Integer = 0
         TipoCallback = 0
-        totenginecount = VoceChantTTS.GetResourceCount(ChantSpeechResource.ChantTTSEventResource, 0)
+        totenginecount = VoceChantTTS.GetResourceCount(ChantSpeechResource.CSRTTSEvent, 0)
         For Contatore = 0 To totenginecount - 1
             ' Always reads the event at index 0 and removes it at the end of the pass, so the
             ' queue drains in arrival order. The count is taken once, before the loop.
@@ -751,7 +751,7 @@ Public Class FormLibro
                     If My.Settings.EvidenziaParolaDuranteLettura Then
                         Indice1 = EventoVoce.Position
                         LunghezzaTesto = 0
-                        TipoCallback = VoceChantTTS.GetNumberProperty(ChantNumberProperty.ChantEventType)
+                        TipoCallback = VoceChantTTS.GetNumberProperty(ChantNumberProperty.CNPEventType)
                         If TipoCallback = 4 Then 'E' una sentenza e devo analizzare le parole
                             ' InStr is 1-based while Position is 0-based, so the search starts at
                             ' the word's first character. For "Il gatto dorme" at Position 3 the
@@ -818,7 +818,7 @@ Public Class FormLibro
                 LineaPosizioneCaret = LineaPosizioneCaret + QuanteRighePerScroll
             End If
 
-            VoceChantTTS.RemoveResource(ChantSpeechResource.ChantTTSEventResource, 0)
+            VoceChantTTS.RemoveResource(ChantSpeechResource.CSRTTSEvent, 0)
         Next
 
     End Sub
