@@ -14,6 +14,8 @@ Public Module Ambiente
     Private ReadOnly Visti As New Dictionary(Of Form, Date)
     ''' <summary>The text of each modal dialog that no answer was queued for (closed after 3 s).</summary>
     Public ReadOnly DialoghiInattesi As New List(Of String)
+    ''' <summary>Exceptions raised while handling messages (Mono would end the message loop on them).</summary>
+    Public ReadOnly ErroriInterfaccia As New List(Of Exception)
 
     ''' <summary>Runs Corpo on the UI thread with a new user folder and default settings, then closes
     ''' every form. An exception in Corpo is thrown again here.</summary>
@@ -21,6 +23,7 @@ Public Module Ambiente
         If Filo Is Nothing Then
             Filo = New Thread(Sub()
                                   Guardia = New Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+                                  AddHandler Application.ThreadException, Sub(o, e) ErroriInterfaccia.Add(e.Exception)
                                   For Each Lavoro As Action In Lavori.GetConsumingEnumerable()
                                       Lavoro()
                                   Next
@@ -35,6 +38,7 @@ Public Module Ambiente
                        Try
                            NuovaCartellaUtente()
                            Corpo()
+                           If ErroriInterfaccia.Count > 0 Then Throw New Exception("error in a message handler", ErroriInterfaccia(0))
                        Catch ex As Exception
                            Errore = ex
                        Finally
@@ -55,6 +59,7 @@ Public Module Ambiente
         ModuloImpostazioni.NomeCartellaCopertine = Cartella & "Biblioteca/copertine/"
         CreaLibro.My.MySettings.Default.Reset()
         DialoghiInattesi.Clear()
+        ErroriInterfaccia.Clear()
         Risposte.Clear()
         Return Cartella
     End Function
@@ -111,6 +116,30 @@ Public Module Ambiente
                 Dialogo.DialogResult = DialogResult.Cancel
             End If
         Next
+    End Sub
+
+    ''' <summary>Presses and releases Chiave: the messages go through the program's message loop and
+    ''' filters, as the keyboard's do.</summary>
+    Public Sub Tasto(ByVal Finestra As Control, ByVal Chiave As Keys)
+        Posta(Finestra, &H100, New IntPtr(Chiave), IntPtr.Zero)
+        Posta(Finestra, &H101, New IntPtr(Chiave), IntPtr.Zero)
+        Pompa(100)
+    End Sub
+
+    ''' <summary>A left click in the middle of Bersaglio, through the message loop.</summary>
+    Public Sub Clic(ByVal Bersaglio As Control)
+        Dim Punto As New IntPtr((Bersaglio.Height \ 2) << 16 Or (Bersaglio.Width \ 2))
+        Posta(Bersaglio, &H201, New IntPtr(1), Punto)
+        Posta(Bersaglio, &H202, IntPtr.Zero, Punto)
+        Pompa(100)
+    End Sub
+
+    Private Sub Posta(ByVal Finestra As Control, ByVal Messaggio As Integer, ByVal WParam As IntPtr, ByVal LParam As IntPtr)
+        Dim Piattaforma As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Dim TipoMessaggio As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Msg")
+        Piattaforma.GetMethod("PostMessage", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic, Nothing,
+                              {GetType(IntPtr), TipoMessaggio, GetType(IntPtr), GetType(IntPtr)}, Nothing).
+            Invoke(Nothing, {Finestra.Handle, [Enum].ToObject(TipoMessaggio, Messaggio), WParam, LParam})
     End Sub
 
     ''' <summary>Closes every open form and lets the closing run.</summary>
