@@ -34,7 +34,12 @@ Public Class AbbinamentoTests
         F.Show()
         Application.DoEvents()
         C.AvviaEsercizio()
-        Application.DoEvents()
+        ' Until the window is mapped and drawn, the X server may not deliver the pointer to it.
+        Dim Pronto As Date = Now.AddMilliseconds(500)
+        While Now < Pronto
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
         Return F
     End Function
 
