@@ -407,11 +407,7 @@ Public Class FormBiblioteca
 
         My.Application.DoEvents()
         QualeForm.Show()
-        ' Only keyboard/mouse mode closes the form here. The scan-mode key handlers call Me.Close
-        ' themselves after this returns.
-        If My.Settings.ModalitaInput = 0 Then
-            Me.Close()
-        End If
+        Me.Close()
 
     End Sub
 
