@@ -276,7 +276,7 @@ Public Class FormLibro
         ' Must run after VoceChantTTS is created, because VoceChantTTS_HasEvent relies on these
         ' callbacks.
         RegistraEventi()
-        LibriBindingSource.Sort = "Numero_Pagina"
+        LibriBindingSource.Sort = "numero_pagina"
 
         If My.Settings.UsaCursoreManina = True Then
             ImpostaCursore()
@@ -467,9 +467,9 @@ Public Class FormLibro
         End If
 
         ' Highlighting uses the engine's Position directly as a RichTextBox index, so the spoken
-        ' text and the box text must share offsets. Turning each CRLF into a single CR keeps every
+        ' text and the box text must share offsets. Turning each CRLF into a single LF keeps every
         ' line break one character long.
-        StringaDaLeggere = StringaDaLeggere.Replace(vbCrLf, Chr(13))
+        StringaDaLeggere = StringaDaLeggere.Replace(vbCrLf, Chr(10))
 
         If My.Settings.EvidenziaParolaDuranteLettura Then
             FormLettura.RichTextBoxLettura.Text = StringaDaLeggere
@@ -672,7 +672,7 @@ Public Class FormLibro
         End If
         If PaginaDaLeggere = 2 Then
             'Controllo se c'è un video nella seconda pagina
-            If Pagina2 > 0 Then
+            If Pagina2 > 0 And Pagina2 <= My.Settings.QuantePagineLibroCorrente Then
                 For Contatore = 0 To LibriBindingSource.Count - 1 Step 1
                     'cerco se la pagina ha il video...
                     With LibriBindingSource(Contatore)

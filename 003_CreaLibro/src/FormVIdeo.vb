@@ -273,6 +273,8 @@ Public Class FormVideo
             DsError.ThrowExceptionForHR(hr)
             hr = Me.videoWindow.put_Owner(PictureBoxVideo.Handle)
             DsError.ThrowExceptionForHR(hr)
+            hr = Me.videoWindow.put_WindowStyle(WindowStyle.Child Or WindowStyle.ClipSiblings Or WindowStyle.ClipChildren)
+            DsError.ThrowExceptionForHR(hr)
             hr = Me.basicVideo.GetVideoSize(LarghezzaVideo, AltezzaVideo)
             Me.TimerDimensioneVideo.Start()
             hr = Me.mediaControl.Run()

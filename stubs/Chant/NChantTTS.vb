@@ -1,9 +1,9 @@
 ' Stand-in for Chant.SpeechKit's NChantTTS, NChantTTSEvent and NChantTTSEngine: a speech device
 ' that makes no sound. StartPlayback queues the started event, one word-position event per word
-' of the text (its Position and Length in the text) and the done event; StopPlayback drops what
-' is still to come and queues the audio-stop event. A WinForms timer delivers one event per tick
-' on the owner form's thread: a registered callback goes into the event resource list and raises
-' HasEvent, another one passes in silence.
+' of the text (its Position and Length in the text; per sentence when CNPEventType is 4) and the
+' done event; StopPlayback drops what is still to come and queues the audio-stop event. A WinForms
+' timer delivers one event per tick on the owner form's thread: a registered callback goes into the
+' event resource list and raises HasEvent, another one passes in silence.
 Namespace SpeechKit
     Public Class NChantTTS
         Private ReadOnly Proprietario As Form
@@ -45,7 +45,7 @@ Namespace SpeechKit
 
         Public Sub StartPlayback(Testo As String)
             Accoda(ChantCallback.CCTTSStarted, 0, 0)
-            For Each Parola As Match In Regex.Matches(Testo, "\w+")
+            For Each Parola As Match In Regex.Matches(Testo, If(GetNumberProperty(ChantNumberProperty.CNPEventType) = 4, "\w[^.!?]*", "\w+"))
                 Accoda(ChantCallback.CCTTSWordPosition, Parola.Index, Parola.Length)
             Next
             Accoda(ChantCallback.CCTTSDone, Testo.Length, 0)

@@ -37,6 +37,7 @@ Public Class AxShockwaveFlash
     End Property
 
     Public Function GetVariable(name As String) As String
+        Avvia()
         If name = "PaginaCorrente" Then Return CStr(PaginaCorrente)
         Return Nothing
     End Function
@@ -44,6 +45,7 @@ Public Class AxShockwaveFlash
     ''' <summary>The movie acts on TestoAzioni.QualeAzione: avanti, indietro, pag1.</summary>
     Public Sub SetVariable(name As String, value As String)
         If name <> "TestoAzioni.QualeAzione" Then Return
+        Avvia()
         Select Case value
             Case "avanti" : If PaginaCorrente + 2 <= Pagine Then PaginaCorrente += 2
             Case "indietro" : If PaginaCorrente > 0 Then PaginaCorrente -= 2
@@ -58,6 +60,11 @@ Public Class AxShockwaveFlash
 
     Protected Overrides Sub OnHandleCreated(e As EventArgs)
         MyBase.OnHandleCreated(e)
+        Avvia()
+    End Sub
+
+    ' The movie starts (reads the description) when shown or first spoken to.
+    Private Sub Avvia()
         If Pagine >= 0 Then Return
         Pagine = 0
         Dim Descrizione = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "libro.xml")
