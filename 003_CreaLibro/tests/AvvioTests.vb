@@ -119,9 +119,13 @@ Public Class AvvioTests
                                              End Function))
                          Assert.Same(Impostazioni, C.PropertyGridImpostazioni.SelectedObject)
                          Impostazioni.ModalitaInput = 1
+                         Impostazioni.ColoreScansione = Color.Green
                          C.ButtonSalva.PerformClick()
                          Impostazioni.Reload()
                          Assert.Equal(1, Impostazioni.ModalitaInput)
+                         Assert.Equal(Color.Green, Impostazioni.ColoreScansione)
+                         ' A setting left as it was keeps its value through the save.
+                         Assert.Equal(Color.White, Impostazioni.ColoreSfondoTesto)
                          Dim Nuova As FormAvvio = Nothing
                          Assert.True(Attendi(Function()
                                                  Nuova = Aperta(Of FormAvvio)()
