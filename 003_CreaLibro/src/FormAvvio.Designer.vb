@@ -74,7 +74,7 @@ Partial Class FormAvvio
         '
         Me.GestioneLibriToolStripMenuItem.Name = "GestioneLibriToolStripMenuItem"
         Me.GestioneLibriToolStripMenuItem.Size = New System.Drawing.Size(91, 20)
-        Me.GestioneLibriToolStripMenuItem.Text = "Gestione &Libri"
+        Me.GestioneLibriToolStripMenuItem.Text = "&Gestione Libri"
         '
         'UtilitàToolStripMenuItem
         '
