@@ -28,6 +28,9 @@ Public Class FormGestioneElencoLibri
 
     Private Sub ImpostaControlli(ByVal StatoModifica As Boolean)
         Me.Elenco_libriDataGridView.ReadOnly = Not StatoModifica
+        ' Mono keeps the designer's ReadOnly on each column: the two the user edits follow the grid.
+        Me.TitoloLibroDataGridViewTextBoxColumn.ReadOnly = Not StatoModifica
+        Me.BibliotecaDataGridViewCheckBoxColumn.ReadOnly = Not StatoModifica
 
         Me.ButtonNuovoLibro.Enabled = Not StatoModifica
         Me.ButtonSalvaModificheLibro.Enabled = StatoModifica
@@ -164,7 +167,8 @@ Public Class FormGestioneElencoLibri
 
     Private Sub ButtonNuovoLibro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNuovoLibro.Click
         SalvaElencoLibri()
-        Me.Elenco_libriBindingSource.AddNew()
+        ' Mono's AddNew leaves the position where it was: the new row is made current here.
+        Me.Elenco_libriBindingSource.Position = Me.Elenco_libriBindingSource.IndexOf(Me.Elenco_libriBindingSource.AddNew())
 
         Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("biblioteca") = True
         Me.Elenco_libriBindingSource.EndEdit()
@@ -369,7 +373,7 @@ Public Class FormGestioneElencoLibri
         If Not NomeDatabaseEsterno Then
 
             Archivio.ExtractAll(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
-            Elenco_libriBindingSource.AddNew()
+            Elenco_libriBindingSource.Position = Elenco_libriBindingSource.IndexOf(Elenco_libriBindingSource.AddNew())
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("Titolo libro") = NomeCartella
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("nomeMDB_Cartella") = NomeCartella
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("biblioteca") = True
@@ -400,7 +404,7 @@ Public Class FormGestioneElencoLibri
             MsgBox(NomeCartella)
 
             Archivio.ExtractAll(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
-            Elenco_libriBindingSource.AddNew()
+            Elenco_libriBindingSource.Position = Elenco_libriBindingSource.IndexOf(Elenco_libriBindingSource.AddNew())
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("Titolo libro") = NomeCartella
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("nomeMDB_Cartella") = NomeCartella
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("biblioteca") = True
@@ -556,6 +560,11 @@ Public Class FormGestioneElencoLibri
             LabelNomeDatabase.Text = ""
         End Try
 
+    End Sub
+
+    Private Sub Elenco_libriDataGridView_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles Elenco_libriDataGridView.CellFormatting
+        ' Mono's image cell cannot format a missing cover (Nothing or DBNull): it is left empty.
+        If e.ColumnIndex = ImmagineCopertinaDataGridViewImageColumn.Index AndAlso Not TypeOf e.Value Is Byte() Then e.Value = Nothing : e.FormattingApplied = True
     End Sub
 
     Private Sub Elenco_libriDataGridView_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Elenco_libriDataGridView.CellContentClick
