@@ -146,6 +146,8 @@ Public Module Ambiente
     Public Sub ChiudiTutto()
         For Each Finestra As Form In Application.OpenForms.OfType(Of Form)().ToList()
             Try
+                ' Mono does not close a disabled form.
+                Finestra.Enabled = True
                 If Finestra.Modal Then Finestra.DialogResult = DialogResult.Cancel Else Finestra.Close()
             Catch
             End Try
