@@ -321,7 +321,6 @@ Partial Class FormGestionePagineLibro
         Me.TestopaginaDataGridViewTextBoxColumn.DefaultCellStyle = DataGridViewCellStyle20
         Me.TestopaginaDataGridViewTextBoxColumn.HeaderText = "testo pagina"
         Me.TestopaginaDataGridViewTextBoxColumn.Name = "TestopaginaDataGridViewTextBoxColumn"
-        Me.TestopaginaDataGridViewTextBoxColumn.ReadOnly = True
         Me.TestopaginaDataGridViewTextBoxColumn.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         '
         'ImmagineDataGridViewImageColumn

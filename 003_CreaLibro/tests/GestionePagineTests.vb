@@ -1,0 +1,73 @@
+''' <summary>The page editor (FormGestionePagineLibro) on a book the test makes, opened as Gestione libri opens it.</summary>
+<Collection("Schermo")>
+Public Class GestionePagineTests
+
+    ''' <summary>A page image of one colour, as PNG bytes.</summary>
+    Private Shared Function Pagina(ByVal Colore As Color) As Byte()
+        Using B As New Bitmap(500, 700), G As Graphics = Graphics.FromImage(B), M As New MemoryStream()
+            G.Clear(Colore)
+            B.Save(M, Imaging.ImageFormat.Png)
+            Return M.ToArray()
+        End Using
+    End Function
+
+    ''' <summary>Makes book "prova" (in the library when Biblioteca) with one page per colour, and opens the editor on it.</summary>
+    Private Shared Function Apri(ByVal Biblioteca As Boolean, ByVal ParamArray Colori() As Color) As FormGestionePagineLibro
+        Dim Programma As String = Path.GetDirectoryName(GetType(FormAvvio).Assembly.Location)
+        Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente)
+        Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaDataBaseBibliotecaUtente)
+        File.Copy(Path.Combine(Programma, "ModelloLibro.mdb"), ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "prova.mdb")
+        File.Copy(Path.Combine(Programma, "libri.mdb"), ModuloImpostazioni.NomeFileBiblioteca)
+        CreaLibro.My.MySettings.Default.RunTimeLibriConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & ModuloImpostazioni.NomeFileBiblioteca
+        CreaLibro.My.MySettings.Default.RunTimeLibroInUsoConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "prova.mdb"
+        Dim Elenco As New GestioneLibriDataSet()
+        Elenco.elenco_libri.Addelenco_libriRow("Il titolo", Biblioteca, "prova", Nothing)
+        Call New GestioneLibriDataSetTableAdapters.elenco_libriTableAdapter().Update(Elenco.elenco_libri)
+        Dim Libro As New LibroInUsoDataSet()
+        For i As Integer = 0 To Colori.Length - 1
+            Libro.libri.AddlibriRow(CShort(i + 1), "testo " & (i + 1), Pagina(Colori(i)), "", "")
+        Next
+        Call New LibroInUsoDataSetTableAdapters.libriTableAdapter().Update(Libro.libri)
+        Dim Editor As FormGestionePagineLibro = CreaLibro.My.MyProject.Forms.FormGestionePagineLibro
+        Editor.LibroDaModificare = "prova"
+        Editor.Show()
+        Assert.True(Attendi(Function() Aperta(Of FormGestionePagineLibro)() IsNot Nothing))
+        Pompa()
+        Return Editor
+    End Function
+
+    <Fact>
+    Public Sub LaperturaMostraLePagineEIlTitolo()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red, Color.Blue)
+                         Assert.Equal("Il titolo", F.Titolo_libroLabel1.Text)
+                         Assert.Equal(2, F.LibroDataGridView.RowCount)
+                         Assert.Equal("testo 2", F.LibroDataGridView.Rows(1).Cells(1).Value)
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    ''' <summary>The pages of the book as stored, in numero_pagina order.</summary>
+    Private Shared Function Salvate() As LibroInUsoDataSet.libriRow()
+        Dim Libro As New LibroInUsoDataSet()
+        Call New LibroInUsoDataSetTableAdapters.libriTableAdapter().Fill(Libro.libri)
+        Return Libro.libri.Rows.Cast(Of LibroInUsoDataSet.libriRow)().OrderBy(Function(r) r.numero_pagina).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub IlTestoSiModificaNellaGrigliaESiSalvaAllUscita()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red, Color.Blue)
+                         F.ButtonModificaTestoPagina.PerformClick()
+                         Assert.Equal("Salva modifiche", F.ButtonModificaTestoPagina.Text)
+                         F.LibroDataGridView.CurrentCell = F.LibroDataGridView.Rows(1).Cells(1)
+                         F.LibroDataGridView.BeginEdit(True)
+                         F.LibroDataGridView.EditingControl.Text = "nuovo testo"
+                         F.LibroDataGridView.EndEdit()
+                         F.ButtonModificaTestoPagina.PerformClick()
+                         F.EsciToolStripMenuItem.PerformClick()
+                         Assert.True(Attendi(Function() Aperta(Of FormGestioneElencoLibri)() IsNot Nothing))
+                         Assert.Equal("nuovo testo", Salvate()(1).testo_pagina)
+                     End Sub)
+    End Sub
+End Class
