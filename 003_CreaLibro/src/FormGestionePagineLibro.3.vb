@@ -142,6 +142,11 @@ Partial Public Class FormGestionePagineLibro
         End If
     End Sub
 
+    Private Sub LibroDataGridView_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles LibroDataGridView.CellFormatting, LibriDataGridView1.CellFormatting
+        ' Mono's image cells throw on an empty value (a new page has no image until saved): show none.
+        If e.Value Is Nothing OrElse IsDBNull(e.Value) Then e.Value = Nothing : e.FormattingApplied = True
+    End Sub
+
     Private Sub LibroDataGridView_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles LibroDataGridView.CellEndEdit
 
         ' Validate and EndEdit move the edited value into the data row; nothing is written to the
@@ -176,6 +181,7 @@ Partial Public Class FormGestionePagineLibro
     Sub ImpostaVideataPerGestionePagina()
         PagineLibroModificate = True
         TabControl1.TabPages.Add(TabPagePaginaLibro)
+        TabControl1.SelectedTab = TabPagePaginaLibro ' before the selected tab goes, or Mono leaves the page hidden
         If TabControl1.TabPages.Contains(TabPageGestionePagine) Then
             TabControl1.TabPages.Remove(TabPageGestionePagine)
         End If
@@ -223,6 +229,7 @@ Partial Public Class FormGestionePagineLibro
     Private Sub AggiungiPagina()
 
         LibriBindingSource.AddNew()
+        LibriBindingSource.Position = LibriBindingSource.Count - 1 ' Mono's AddNew leaves the position where it was
         ' Pages are numbered from 1, and Count already includes the new row, so with 5 pages the
         ' new one becomes page 6.
         LibriBindingSource(LibriBindingSource.Position)("numero_pagina") = LibriBindingSource.Count

@@ -70,4 +70,47 @@ Public Class GestionePagineTests
                          Assert.Equal("nuovo testo", Salvate()(1).testo_pagina)
                      End Sub)
     End Sub
+
+    ''' <summary>The colour at X, Y of stored image bytes.</summary>
+    Private Shared Function Punto(ByVal Immagine As Byte(), ByVal X As Integer, ByVal Y As Integer) As Color
+        Using M As New MemoryStream(Immagine), B As New Bitmap(M)
+            Return B.GetPixel(X, Y)
+        End Using
+    End Function
+
+    Private Shared Function Vicini(ByVal A As Color, ByVal B As Color) As Boolean
+        Return Math.Abs(CInt(A.R) - B.R) + Math.Abs(CInt(A.G) - B.G) + Math.Abs(CInt(A.B) - B.B) < 60
+    End Function
+
+    <Fact>
+    Public Sub NuovaPaginaBiancaDopoLUltimaESalvata()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red)
+                         F.ButtonNuovaPagina.PerformClick()
+                         Assert.Same(F.TabPagePaginaLibro, F.TabControl1.SelectedTab)
+                         Assert.Equal("Il titolo  -  Pagina 2", F.TabPagePaginaLibro.Text)
+                         F.ButtonSalvaPaginaChiudi.PerformClick()
+                         Assert.Same(F.TabPageGestionePagine, F.TabControl1.SelectedTab)
+                         Dim Pagine = Salvate()
+                         Assert.Equal(2, Pagine.Length)
+                         Assert.True(Vicini(Color.White, Punto(Pagine(1).immagine, 250, 350)))
+                         Assert.True(Vicini(Color.Red, Punto(Pagine(0).immagine, 250, 350)))
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ModificaPaginaApreLImmagineSalvata()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red, Color.Blue)
+                         F.LibroDataGridView.CurrentCell = F.LibroDataGridView.Rows(1).Cells(0)
+                         F.ButtonModificaPagina.PerformClick()
+                         Assert.Same(F.TabPagePaginaLibro, F.TabControl1.SelectedTab)
+                         Using B As New Bitmap(F.AxImageKitPaginaLibro.Width, F.AxImageKitPaginaLibro.Height)
+                             F.AxImageKitPaginaLibro.DrawToBitmap(B, New Rectangle(Point.Empty, B.Size))
+                             Assert.True(Vicini(Color.Blue, B.GetPixel(250, 350)))
+                         End Using
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
 End Class
