@@ -119,6 +119,7 @@ Partial Public Class FormGestionePagineLibro
 		Try
 			EstraiImmaginiInCartella()
 			FormGestioneElencoLibri.Show()
+			Enabled = True ' Mono does not close a disabled form
 			Close()
 		Catch ex As Exception
 			Enabled = True

@@ -113,4 +113,63 @@ Public Class GestionePagineTests
                          Assert.Empty(DialoghiInattesi)
                      End Sub)
     End Sub
+
+    ''' <summary>Numbers and colours (by the centre pixel) of the stored pages.</summary>
+    Private Shared Function Ordine() As String
+        Return String.Join(" ", Salvate().Select(Function(r) r.numero_pagina & ":" & Punto(r.immagine, 250, 350).Name))
+    End Function
+
+    <Fact>
+    Public Sub EliminaPaginaChiedeERinumera()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red, Color.Lime, Color.Blue)
+                         F.LibroDataGridView.CurrentCell = F.LibroDataGridView.Rows(1).Cells(0)
+                         Rispondi(Premi(DialogResult.No))
+                         F.ButtonEliminaPagina.PerformClick()
+                         Assert.Equal(3, Salvate().Length)
+                         Rispondi(Premi(DialogResult.Yes))
+                         F.ButtonEliminaPagina.PerformClick()
+                         Assert.Equal("1:ffff0000 2:ff0000ff", Ordine())
+                         Assert.Equal(2, F.LibroDataGridView.RowCount)
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SuEGiuScambianoLePagineVicine()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red, Color.Lime, Color.Blue)
+                         F.TabControl1.SelectedTab = F.TabPageRiordinaPagine
+                         F.LibriDataGridView1.CurrentCell = F.LibriDataGridView1.Rows(2).Cells(0)
+                         F.ButtonSu.PerformClick()
+                         Assert.Equal(1, F.LibriBindingSource.Position)
+                         F.LibriDataGridView1.CurrentCell = F.LibriDataGridView1.Rows(0).Cells(0)
+                         F.ButtonGiu.PerformClick()
+                         Rispondi(Premi(DialogResult.OK), Premi(DialogResult.OK))
+                         F.LibriDataGridView1.CurrentCell = F.LibriDataGridView1.Rows(2).Cells(0)
+                         F.ButtonGiu.PerformClick()
+                         F.LibriDataGridView1.CurrentCell = F.LibriDataGridView1.Rows(0).Cells(0)
+                         F.ButtonSu.PerformClick()
+                         F.EsciToolStripMenuItem.PerformClick()
+                         Assert.Equal("1:ff0000ff 2:ffff0000 3:ff00ff00", Ordine())
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AnnullaRicaricaIlTestoSalvato()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red)
+                         Assert.False(F.ButtonAnnullaModifiche.Enabled)
+                         F.ButtonModificaTestoPagina.PerformClick()
+                         F.LibroDataGridView.CurrentCell = F.LibroDataGridView.Rows(0).Cells(1)
+                         F.LibroDataGridView.BeginEdit(True)
+                         F.LibroDataGridView.EditingControl.Text = "da buttare"
+                         F.LibroDataGridView.EndEdit()
+                         F.ButtonAnnullaModifiche.PerformClick()
+                         Assert.Equal("testo 1", F.LibroDataGridView.Rows(0).Cells(1).Value)
+                         Assert.True(F.LibroDataGridView.ReadOnly)
+                         Assert.Equal("Modifica testo pagina", F.ButtonModificaTestoPagina.Text)
+                     End Sub)
+    End Sub
 End Class
