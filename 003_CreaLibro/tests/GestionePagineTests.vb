@@ -16,6 +16,9 @@ Public Class GestionePagineTests
         Dim Programma As String = Path.GetDirectoryName(GetType(FormAvvio).Assembly.Location)
         Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente)
         Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaDataBaseBibliotecaUtente)
+        ModuloImpostazioni.NomeCartellaTemporanea = ModuloImpostazioni.NomeCartellaDataBaseBibliotecaUtente & "tmp/"
+        Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaTemporanea)
+        ModuloImpostazioni.NumeroUndo = 0
         File.Copy(Path.Combine(Programma, "ModelloLibro.mdb"), ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "prova.mdb")
         File.Copy(Path.Combine(Programma, "libri.mdb"), ModuloImpostazioni.NomeFileBiblioteca)
         CreaLibro.My.MySettings.Default.RunTimeLibriConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & ModuloImpostazioni.NomeFileBiblioteca
@@ -170,6 +173,106 @@ Public Class GestionePagineTests
                          Assert.Equal("testo 1", F.LibroDataGridView.Rows(0).Cells(1).Value)
                          Assert.True(F.LibroDataGridView.ReadOnly)
                          Assert.Equal("Modifica testo pagina", F.ButtonModificaTestoPagina.Text)
+                     End Sub)
+    End Sub
+
+    ''' <summary>Calls a control's protected event raiser (OnClick, OnMouseDown...), as a click or drag does.</summary>
+    Private Shared Sub Chiama(ByVal C As Control, ByVal Metodo As String, ByVal Argomento As EventArgs)
+        C.GetType().GetMethod(Metodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(C, {Argomento})
+    End Sub
+
+    ''' <summary>Drags on the page through Punti with Pulsante held.</summary>
+    Private Shared Sub Trascina(ByVal F As FormGestionePagineLibro, ByVal Pulsante As MouseButtons, ByVal ParamArray Punti() As Point)
+        Chiama(F.AxImageKitPaginaLibro, "OnMouseDown", New MouseEventArgs(Pulsante, 1, Punti(0).X, Punti(0).Y, 0))
+        For Each P As Point In Punti.Skip(1)
+            Chiama(F.AxImageKitPaginaLibro, "OnMouseMove", New MouseEventArgs(Pulsante, 0, P.X, P.Y, 0))
+        Next
+        Chiama(F.AxImageKitPaginaLibro, "OnMouseUp", New MouseEventArgs(Pulsante, 1, Punti.Last().X, Punti.Last().Y, 0))
+    End Sub
+
+    ''' <summary>The page as shown at X, Y.</summary>
+    Private Shared Function Mostrato(ByVal F As FormGestionePagineLibro, ByVal X As Integer, ByVal Y As Integer) As Color
+        Using B As New Bitmap(F.AxImageKitPaginaLibro.Width, F.AxImageKitPaginaLibro.Height)
+            F.AxImageKitPaginaLibro.DrawToBitmap(B, New Rectangle(Point.Empty, B.Size))
+            Return B.GetPixel(X, Y)
+        End Using
+    End Function
+
+    ''' <summary>An answer that picks Colore among the colour dialog's base colours and confirms.</summary>
+    Private Shared Function ScegliColore(ByVal Colore As Color) As Action(Of Form)
+        Return Sub(Dialogo)
+                   Dim Tutti As Func(Of Control, IEnumerable(Of Control)) = Nothing
+                   Tutti = Function(C) C.Controls.Cast(Of Control)().SelectMany(Function(K) {K}.Concat(Tutti(K)))
+                   For Each Cella As Control In Tutti(Dialogo).Where(Function(C) C.GetType().Name = "SmallColorControl")
+                       Using B As New Bitmap(Cella.Width, Cella.Height)
+                           Cella.DrawToBitmap(B, New Rectangle(Point.Empty, B.Size))
+                           If B.GetPixel(B.Width \ 2, B.Height \ 2).ToArgb() = Colore.ToArgb() Then Chiama(Cella, "OnClick", EventArgs.Empty) : Exit For
+                       End Using
+                   Next
+                   Tutti(Dialogo).OfType(Of Button)().First(Function(B) B.Text = "OK").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Opens the only (white) page of the book in the editor.</summary>
+    Private Shared Function ApriPagina() As FormGestionePagineLibro
+        Dim F = Apri(False, Color.White)
+        F.ButtonModificaPagina.PerformClick()
+        Return F
+    End Function
+
+    <Fact>
+    Public Sub OgniStrumentoDisegnaSullaPagina()
+        SulloSchermo(Sub()
+                         Dim F = ApriPagina()
+                         F.ButtonMatita.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(20, 20), New Point(120, 20))
+                         Assert.True(Vicini(Color.Black, Mostrato(F, 70, 20)))
+                         Assert.True(Vicini(Color.White, Mostrato(F, 70, 26)))
+                         F.HScrollBarSpessore.Value = 4
+                         Chiama(F.HScrollBarSpessore, "OnScroll", New ScrollEventArgs(ScrollEventType.EndScroll, 4))
+                         Trascina(F, MouseButtons.Left, New Point(20, 60), New Point(120, 60))
+                         Assert.True(Vicini(Color.Black, Mostrato(F, 70, 64)))
+                         F.ButtonLinea.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(20, 100), New Point(50, 130), New Point(120, 100))
+                         Assert.True(Vicini(Color.Black, Mostrato(F, 70, 100)))
+                         Assert.True(Vicini(Color.White, Mostrato(F, 50, 130)))
+                         F.ButtonLineaCurva.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(20, 160), New Point(120, 160))
+                         Trascina(F, MouseButtons.Left, New Point(70, 160), New Point(70, 200))
+                         Assert.True(Vicini(Color.Black, Mostrato(F, 70, 200)))
+                         Assert.True(Vicini(Color.White, Mostrato(F, 70, 160)))
+                         F.ButtonRettangolo.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(20, 240), New Point(120, 300))
+                         Assert.True(Vicini(Color.Black, Mostrato(F, 20, 270)))
+                         Assert.True(Vicini(Color.White, Mostrato(F, 70, 270)))
+                         F.ButtonEllisse.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(150, 240), New Point(250, 300))
+                         Assert.True(Vicini(Color.Black, Mostrato(F, 200, 240)))
+                         Assert.True(Vicini(Color.White, Mostrato(F, 155, 245)))
+                         Rispondi(ScegliColore(Color.Red), ScegliColore(Color.Blue))
+                         Chiama(F.PanelColorePrimoPiano, "OnClick", EventArgs.Empty)
+                         Chiama(F.PanelColoreSfondo, "OnClick", EventArgs.Empty)
+                         Assert.Equal(Color.Red.ToArgb(), F.PanelColorePrimoPiano.BackColor.ToArgb())
+                         F.ButtonFill.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(70, 270))
+                         Assert.True(Vicini(Color.Red, Mostrato(F, 70, 250)))
+                         Assert.True(Vicini(Color.White, Mostrato(F, 70, 320)))
+                         F.ButtonGomma.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(30, 280), New Point(110, 280))
+                         Assert.True(Vicini(Color.Blue, Mostrato(F, 70, 280)))
+                         F.ButtonCatturaColore.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(20, 20))
+                         Assert.Equal(Color.Black.ToArgb(), F.PanelColorePrimoPiano.BackColor.ToArgb())
+                         F.ButtonInserisciTestoGrafico.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(300, 400))
+                         F.AxImageKitPaginaLibro.Controls.OfType(Of TextBox)().Single().Text = "Ciao Ciao"
+                         F.ButtonSalvaPaginaChiudi.PerformClick()
+                         Using Salvata As New Bitmap(New MemoryStream(Salvate()(0).immagine))
+                             Assert.True(Vicini(Color.Black, Salvata.GetPixel(70, 20)))
+                             Assert.True(Vicini(Color.Blue, Salvata.GetPixel(70, 280)))
+                             Assert.Contains(Enumerable.Range(300, 60).SelectMany(Function(X) Enumerable.Range(400, 20).Select(Function(Y) Salvata.GetPixel(X, Y))), Function(C) Vicini(Color.Black, C))
+                         End Using
+                         Assert.Empty(DialoghiInattesi)
                      End Sub)
     End Sub
 End Class
