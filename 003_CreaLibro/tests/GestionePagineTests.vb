@@ -275,4 +275,24 @@ Public Class GestionePagineTests
                          Assert.Empty(DialoghiInattesi)
                      End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AnnullaRiportaLImmaginePrecedenteENuovoLaPulisce()
+        SulloSchermo(Sub()
+                         Dim F = ApriPagina()
+                         F.ButtonMatita.PerformClick()
+                         Trascina(F, MouseButtons.Left, New Point(20, 20), New Point(120, 20))
+                         Trascina(F, MouseButtons.Left, New Point(20, 60), New Point(120, 60))
+                         Assert.True(File.Exists(ModuloImpostazioni.NomeCartellaTemporanea & "crealibro_undo_2.png"))
+                         F.ButtonUndo.PerformClick()
+                         Assert.True(Vicini(Color.White, Mostrato(F, 70, 60)))
+                         Assert.True(Vicini(Color.Black, Mostrato(F, 70, 20)))
+                         F.CheckBoxGriglia.Checked = True
+                         Assert.False(Vicini(Color.White, Mostrato(F, 25, 300)))
+                         F.ButtonNuovo.PerformClick()
+                         Assert.True(Vicini(Color.White, Mostrato(F, 70, 20)))
+                         F.CheckBoxGriglia.Checked = False
+                         Assert.True(Vicini(Color.White, Mostrato(F, 25, 300)))
+                     End Sub)
+    End Sub
 End Class
