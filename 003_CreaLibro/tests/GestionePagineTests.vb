@@ -295,4 +295,73 @@ Public Class GestionePagineTests
                          Assert.True(Vicini(Color.White, Mostrato(F, 25, 300)))
                      End Sub)
     End Sub
+
+    ''' <summary>An answer that types Percorso in a file dialog and opens it (after Mono's dialog has
+    ''' made its thumbnails: closing it while it makes them hangs).</summary>
+    Private Shared Function ScegliFile(ByVal Percorso As String) As Action(Of Form)
+        Return Sub(Dialogo)
+                   Pompa(1000)
+                   Dialogo.Controls.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) AndAlso C.DropDownStyle = ComboBoxStyle.DropDown).Text = Percorso
+                   Dialogo.Controls.OfType(Of Button)().First(Function(B) B.Text = "Open").PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Writes a Larghezza x 50 picture, left half red and right half white; returns its path.</summary>
+    Private Shared Function Figura(ByVal Larghezza As Integer) As String
+        Dim Percorso As String = ModuloImpostazioni.NomeCartellaDataBaseBibliotecaUtente & "figura.png"
+        Using B As New Bitmap(Larghezza, 50), G As Graphics = Graphics.FromImage(B)
+            G.Clear(Color.White)
+            G.FillRectangle(Brushes.Red, 0, 0, Larghezza \ 2, 50)
+            B.Save(Percorso, Imaging.ImageFormat.Png)
+        End Using
+        Return Percorso
+    End Function
+
+    <Fact>
+    Public Sub InserisciImmagineDoveSiCliccaColBiancoTrasparente()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Lime)
+                         F.ButtonModificaPagina.PerformClick()
+                         F.RadioButton2.Checked = True
+                         Rispondi(ScegliFile(Figura(100)))
+                         F.ButtonInserisciImmagine.PerformClick()
+                         Assert.Same(F.TabPageTemp, F.TabControl1.SelectedTab)
+                         Chiama(F.PictureBoxCopiaImmagine, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 200, 300, 0))
+                         Assert.Same(F.TabPagePaginaLibro, F.TabControl1.SelectedTab)
+                         Assert.True(Vicini(Color.Red, Mostrato(F, 220, 320)))
+                         Assert.True(Vicini(Color.Lime, Mostrato(F, 280, 320)))
+                         Assert.True(Vicini(Color.Lime, Mostrato(F, 190, 320)))
+                         Assert.True(Vicini(Color.Lime, Mostrato(F, 220, 360)))
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InserisciImmagineATuttaPaginaConTrasparenza()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Blue)
+                         F.ButtonModificaPagina.PerformClick()
+                         F.CheckBoxTuttaPagina.Checked = True
+                         F.HScrollBarTrasparenzaImmagine.Value = 128
+                         Rispondi(ScegliFile(Figura(100)))
+                         F.ButtonInserisciImmagine.PerformClick()
+                         Chiama(F.PictureBoxCopiaImmagine, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                         Assert.True(Vicini(Color.FromArgb(128, 0, 127), Mostrato(F, 100, 100)))
+                         Assert.True(Vicini(Color.FromArgb(128, 128, 255), Mostrato(F, 400, 200)))
+                         Assert.True(Vicini(Color.Blue, Mostrato(F, 250, 260)))
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImmagineDiSfondoCopreLaPagina()
+        SulloSchermo(Sub()
+                         Dim F = ApriPagina()
+                         Rispondi(ScegliFile(Figura(10)))
+                         F.ButtonImmagineSfondo.PerformClick()
+                         Assert.True(Vicini(Color.Red, Mostrato(F, 100, 650)))
+                         Assert.True(Vicini(Color.White, Mostrato(F, 400, 650)))
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
 End Class
