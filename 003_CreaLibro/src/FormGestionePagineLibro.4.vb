@@ -705,6 +705,7 @@ Partial Public Class FormGestionePagineLibro
         AxImageKitPaginaLibro.Edit.Action = 2
 
         NomeImmagineDaIncollare = NomeFileTmp
+        RadioButton1.Checked = Not Trasparente : RadioButton2.Checked = Trasparente ' the click pastes with these
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
         PictureBoxCopiaImmagine.Enabled = False
         PictureBoxCopiaImmagine.Size = AxImageKitPaginaLibro.Size

@@ -364,4 +364,92 @@ Public Class GestionePagineTests
                          Assert.Empty(DialoghiInattesi)
                      End Sub)
     End Sub
+
+    ''' <summary>Opens the text tab of the only page of a book whose page is Colore.</summary>
+    Private Shared Function ApriTesto(ByVal Colore As Color) As FormGestionePagineLibro
+        Dim F = Apri(False, Colore)
+        F.ButtonModificaPagina.PerformClick()
+        F.ButtonTesto.PerformClick()
+        Assert.Same(F.TabPageTesto, F.TabControl1.SelectedTab)
+        Return F
+    End Function
+
+    <Fact>
+    Public Sub LaBarraDelTestoFormattaLaSelezione()
+        SulloSchermo(Sub()
+                         Dim F = ApriTesto(Color.White)
+                         F.RTF_Testo.Focus()
+                         F.RTF_Testo.Text = "Prima riga"
+                         F.RTF_Testo.SelectAll()
+                         F.StripButtonGrassetto.PerformClick()
+                         Assert.True(F.RTF_Testo.SelectionFont.Bold)
+                         Assert.True(F.StripButtonGrassetto.Checked)
+                         F.StripButtonCorsivo.PerformClick()
+                         Assert.True(F.RTF_Testo.SelectionFont.Italic AndAlso F.RTF_Testo.SelectionFont.Bold)
+                         F.ToolStripButtonAllineaCentro.PerformClick()
+                         Assert.Equal(HorizontalAlignment.Center, F.RTF_Testo.SelectionAlignment)
+                         F.ButtonChiudiTesto.Focus()
+                         F.ButtonChiudiTesto.PerformClick()
+                         Assert.Same(F.TabPagePaginaLibro, F.TabControl1.SelectedTab)
+                         F.ButtonSalvaPaginaChiudi.PerformClick()
+                         Assert.Equal("Prima riga", Salvate()(0).testo_pagina)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportaTxtERtfERifiutaGliAltri()
+        SulloSchermo(Sub()
+                         Dim F = ApriTesto(Color.White)
+                         Dim Cartella As String = ModuloImpostazioni.NomeCartellaDataBaseBibliotecaUtente
+                         File.WriteAllText(Cartella & "a.txt", "dal txt")
+                         File.WriteAllText(Cartella & "b.rtf", "{\rtf1\ansi {\b dal} rtf}")
+                         File.WriteAllText(Cartella & "c.doc", "no")
+                         Rispondi(ScegliFile(Cartella & "a.txt"))
+                         F.ButtonImportaTesto.PerformClick()
+                         Assert.Equal("dal txt", F.RTF_Testo.Text)
+                         Rispondi(ScegliFile(Cartella & "b.rtf"))
+                         F.ButtonImportaTesto.PerformClick()
+                         Assert.Equal("dal rtf", F.RTF_Testo.Text.Trim())
+                         Dim Messaggio As String = ""
+                         Rispondi(ScegliFile(Cartella & "c.doc"), Sub(D)
+                                                                     Messaggio = Testi(D)
+                                                                     D.DialogResult = DialogResult.OK
+                                                                 End Sub)
+                         F.ButtonImportaTesto.PerformClick()
+                         Assert.Contains("Impossibile aprire il file", Messaggio)
+                         Assert.Equal("dal rtf", F.RTF_Testo.Text.Trim())
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConfermaMetteIlTestoDoveSiCliccaSenzaSfondo()
+        SulloSchermo(Sub()
+                         Dim F = ApriTesto(Color.Lime)
+                         F.RTF_Testo.Font = New Font(FontFamily.GenericSansSerif, 40, FontStyle.Bold)
+                         F.RTF_Testo.Text = "MMMM"
+                         F.CheckBoxTestoTrasparente.Checked = True
+                         Pompa(500)
+                         F.ButtonConfermaTesto.PerformClick()
+                         Assert.Same(F.TabPageTemp, F.TabControl1.SelectedTab)
+                         Chiama(F.PictureBoxCopiaImmagine, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 100, 200, 0))
+                         Assert.True(Vicini(Color.Lime, Mostrato(F, 110, 210)))
+                         Assert.True(Vicini(Color.Lime, Mostrato(F, 90, 240)))
+                         Assert.Contains(Enumerable.Range(100, 200).Select(Function(X) Mostrato(F, X, 260)), Function(C) Vicini(Color.Black, C))
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConfermaATuttaPaginaCopreLaPagina()
+        SulloSchermo(Sub()
+                         Dim F = ApriTesto(Color.Lime)
+                         F.RTF_Testo.Text = "testo"
+                         F.CheckBoxTestoATuttaPagina.Checked = True
+                         Pompa(500)
+                         F.ButtonConfermaTesto.PerformClick()
+                         Assert.Same(F.TabPagePaginaLibro, F.TabControl1.SelectedTab)
+                         Assert.True(Vicini(Color.White, Mostrato(F, 400, 600)))
+                     End Sub)
+    End Sub
 End Class
