@@ -452,4 +452,66 @@ Public Class GestionePagineTests
                          Assert.True(Vicini(Color.White, Mostrato(F, 400, 600)))
                      End Sub)
     End Sub
+
+    <Fact>
+    Public Sub SuonoImportatoSuonaESiEliminaSeNessunAltraPaginaLoUsa()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red, Color.Blue)
+                         Dim Wav As String = ModuloImpostazioni.NomeCartellaDataBaseBibliotecaUtente & "voce.wav"
+                         Using W As New BinaryWriter(File.Create(Wav))
+                             W.Write("RIFF".ToCharArray()) : W.Write(36 + 800) : W.Write("WAVEfmt ".ToCharArray()) : W.Write(16) : W.Write(&H10001) : W.Write(8000) : W.Write(8000) : W.Write(&H80001)
+                             W.Write("data".ToCharArray()) : W.Write(800) : W.Write(Enumerable.Repeat(CByte(128), 800).ToArray())
+                         End Using
+                         Dim Copia As String = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "prova_audio/voce.wav"
+                         For Pagina As Integer = 0 To 1
+                             F.LibroDataGridView.CurrentCell = F.LibroDataGridView.Rows(Pagina).Cells(0)
+                             F.ButtonModificaPagina.PerformClick()
+                             Rispondi(ScegliFile(Wav))
+                             If Pagina = 1 Then Rispondi(Premi(DialogResult.Yes))
+                             F.ButtonImportaAudio.PerformClick()
+                             Assert.True(File.Exists(Copia))
+                             Assert.True(F.ButtonRiproduciAudio.Enabled AndAlso Not F.ButtonImportaAudio.Enabled)
+                             F.ButtonRiproduciAudio.PerformClick()
+                             F.ButtonInterrompSuono.PerformClick()
+                             F.ButtonSalvaPaginaChiudi.PerformClick()
+                         Next
+                         Assert.Equal({"voce.wav", "voce.wav"}, Salvate().Select(Function(r) r.suono))
+                         F.LibroDataGridView.CurrentCell = F.LibroDataGridView.Rows(1).Cells(0)
+                         F.ButtonModificaPagina.PerformClick()
+                         Rispondi(Premi(DialogResult.Yes))
+                         F.ButtoneEliminaAudio.PerformClick()
+                         Assert.True(File.Exists(Copia))
+                         F.ButtonSalvaPaginaChiudi.PerformClick()
+                         F.LibroDataGridView.CurrentCell = F.LibroDataGridView.Rows(0).Cells(0)
+                         F.ButtonModificaPagina.PerformClick()
+                         Rispondi(Premi(DialogResult.Yes))
+                         F.ButtoneEliminaAudio.PerformClick()
+                         Assert.False(File.Exists(Copia))
+                         Assert.True(F.ButtonImportaAudio.Enabled AndAlso Not F.ButtoneEliminaAudio.Enabled)
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub VideoImportatoSiVedeInFormVideoESiElimina()
+        SulloSchermo(Sub()
+                         Dim F = ApriPagina()
+                         Dim Avi As String = ModuloImpostazioni.NomeCartellaDataBaseBibliotecaUtente & "film.avi"
+                         File.WriteAllBytes(Avi, New Byte(99) {})
+                         Rispondi(ScegliFile(Avi))
+                         F.ButtonImportaVideo.PerformClick()
+                         Dim Copia As String = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "prova_video/film.avi"
+                         Assert.True(File.Exists(Copia))
+                         F.ButtonRiproduciVideo.PerformClick()
+                         Assert.True(Attendi(Function() Aperta(Of FormVideo)() IsNot Nothing))
+                         Assert.Equal(Path.GetFullPath(Copia), Path.GetFullPath(ModuloImpostazioni.NomeFileVideo.Replace("\", "/")))
+                         Aperta(Of FormVideo)().Close()
+                         Rispondi(Premi(DialogResult.Yes))
+                         F.ButtonEliminaVideo.PerformClick()
+                         Assert.False(File.Exists(Copia))
+                         F.ButtonSalvaPaginaChiudi.PerformClick()
+                         Assert.Equal("", Salvate()(0).video)
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
 End Class
