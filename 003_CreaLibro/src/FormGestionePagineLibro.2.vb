@@ -61,7 +61,7 @@ Partial Public Class FormGestionePagineLibro
 		If NumPag >= 0 Then
 
 			' Se esiste una copertina allora =>
-			Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ImmagineCopertina") = LibriBindingSource(0)("immagine")
+			Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ImmagineCopertina") = LibriBindingSource(NumPag)("immagine")
 			' EndEdit must come before Update, or the new cover stays pending and is not written.
 			Elenco_libriBindingSource.EndEdit()
 			If Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("biblioteca") = True Then
@@ -106,7 +106,7 @@ Partial Public Class FormGestionePagineLibro
 			NumPag = LibriBindingSource.Find("numero_pagina", 1)
 			
 			If NumPag >= 0 Then
-				Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ImmagineCopertina") = LibriBindingSource(0)("immagine")
+				Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ImmagineCopertina") = LibriBindingSource(NumPag)("immagine")
 				Elenco_libriBindingSource.EndEdit()
 				If Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("biblioteca") = True Then
 					SalvaCopertina()

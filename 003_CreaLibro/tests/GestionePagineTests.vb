@@ -514,4 +514,52 @@ Public Class GestionePagineTests
                          Assert.Empty(DialoghiInattesi)
                      End Sub)
     End Sub
+
+    ''' <summary>The book's row in the library as stored.</summary>
+    Private Shared Function RigaBiblioteca() As GestioneLibriDataSet.elenco_libriRow
+        Dim Elenco As New GestioneLibriDataSet()
+        Call New GestioneLibriDataSetTableAdapters.elenco_libriTableAdapter().Fill(Elenco.elenco_libri)
+        Return CType(Elenco.elenco_libri.Rows(0), GestioneLibriDataSet.elenco_libriRow)
+    End Function
+
+    ''' <summary>The colour at the centre of an image file.</summary>
+    Private Shared Function Centro(ByVal Percorso As String) As Color
+        Return Punto(File.ReadAllBytes(Percorso), 250, 350)
+    End Function
+
+    <Fact>
+    Public Sub EsciEsportaLePagineELaCopertinaETornaAGestioneLibri()
+        SulloSchermo(Sub()
+                         Dim F = Apri(True, Color.Red, Color.Blue)
+                         F.EsciToolStripMenuItem.PerformClick()
+                         Assert.True(Attendi(Function() Aperta(Of FormGestioneElencoLibri)() IsNot Nothing))
+                         Assert.True(F.IsDisposed)
+                         Dim Cartella As String = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "prova/"
+                         Assert.True(Vicini(Color.Red, Centro(Cartella & "1.jpg")))
+                         Assert.True(Vicini(Color.Blue, Centro(Cartella & "2.jpg")))
+                         Dim Riga = RigaBiblioteca()
+                         Assert.True(Vicini(Color.Red, Punto(Riga.ImmagineCopertina, 250, 350)))
+                         Assert.True(Vicini(Color.Red, Centro(ModuloImpostazioni.NomeCartellaCopertine & Riga.ID & ".png")))
+                         Assert.Empty(DialoghiInattesi)
+                     End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LaCopertinaEQuellaDellaPagina1ESenzaBibliotecaNonHaFile()
+        SulloSchermo(Sub()
+                         Dim F = Apri(False, Color.Red, Color.Blue)
+                         F.TabControl1.SelectedTab = F.TabPageRiordinaPagine
+                         F.LibriDataGridView1.CurrentCell = F.LibriDataGridView1.Rows(1).Cells(0)
+                         F.ButtonSu.PerformClick()
+                         F.EsciToolStripMenuItem.PerformClick()
+                         F = CreaLibro.My.MyProject.Forms.FormGestionePagineLibro
+                         F.LibroDaModificare = "prova"
+                         F.Show()
+                         Pompa()
+                         F.EsciToolStripMenuItem.PerformClick()
+                         Assert.True(Vicini(Color.Blue, Punto(RigaBiblioteca().ImmagineCopertina, 250, 350)))
+                         Assert.True(Vicini(Color.Blue, Centro(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "prova/1.jpg")))
+                         Assert.False(Directory.Exists(ModuloImpostazioni.NomeCartellaCopertine) AndAlso Directory.GetFiles(ModuloImpostazioni.NomeCartellaCopertine).Length > 0)
+                     End Sub)
+    End Sub
 End Class
