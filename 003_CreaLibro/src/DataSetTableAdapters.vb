@@ -3,7 +3,7 @@
 ' its connection string from My.Settings when it connects, because the forms point those settings
 ' at another .mdb at run time.
 
-''' <summary>Fill and Update of one table keyed by its autoincrement ID; the other columns go to the
+''' <summary>Fill (in the given order) and Update of one table keyed by its autoincrement ID; the other columns go to the
 ''' database as ? parameters, the key of UPDATE and DELETE is the row's original ID.</summary>
 Public MustInherit Class JetTableAdapter
     Inherits Global.System.ComponentModel.Component
@@ -14,10 +14,10 @@ Public MustInherit Class JetTableAdapter
 
     Public Property ClearBeforeFill As Boolean = True
 
-    Protected Sub New(connectionString As Func(Of String), table As String, ParamArray columns() As String)
+    Protected Sub New(connectionString As Func(Of String), table As String, order As String, ParamArray columns() As String)
         Me.ConnectionString = connectionString
         Dim names = String.Join(", ", columns.Select(Function(c) "[" & c & "]"))
-        Adapter.SelectCommand = Command("SELECT ID, " & names & " FROM " & table)
+        Adapter.SelectCommand = Command("SELECT ID, " & names & " FROM " & table & " ORDER BY " & order)
         Adapter.InsertCommand = Command("INSERT INTO " & table & " (" & names & ") VALUES (" &
                                         String.Join(", ", columns.Select(Function(c) "?")) & ")", columns)
         Adapter.UpdateCommand = Command("UPDATE " & table & " SET " & String.Join(", ", columns.Select(Function(c) "[" & c & "] = ?")) &
@@ -66,7 +66,7 @@ Namespace GestioneLibriDataSetTableAdapters
         Inherits JetTableAdapter
 
         Public Sub New()
-            MyBase.New(Function() My.Settings.RunTimeLibriConnectionString, "elenco_libri",
+            MyBase.New(Function() My.Settings.RunTimeLibriConnectionString, "elenco_libri", "ID",
                        "Titolo libro", "biblioteca", "nomeMDB_Cartella", "ImmagineCopertina")
         End Sub
     End Class
@@ -83,7 +83,7 @@ Namespace LibroInUsoDataSetTableAdapters
         Inherits JetTableAdapter
 
         Public Sub New()
-            MyBase.New(Function() My.Settings.RunTimeLibroInUsoConnectionString, "libri",
+            MyBase.New(Function() My.Settings.RunTimeLibroInUsoConnectionString, "libri", "numero_pagina",
                        "numero_pagina", "testo_pagina", "immagine", "video", "suono")
         End Sub
     End Class

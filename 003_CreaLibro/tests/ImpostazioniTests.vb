@@ -62,9 +62,12 @@ Public Class ImpostazioniTests
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ModelloLibro.mdb"), Cartella & "Libro_1.mdb")
         Impostazioni.RunTimeLibroInUsoConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & Cartella & "Libro_1.mdb"
         Dim Pagine As New LibroInUsoDataSet, Tabella As New LibroInUsoDataSetTableAdapters.libriTableAdapter
-        Pagine.libri.AddlibriRow(1, "C'era una volta", New Byte() {9, 8}, "v.avi", Nothing)
         Pagine.libri.AddlibriRow(2, "un gatto", Nothing, Nothing, "m.wav")
+        Pagine.libri.AddlibriRow(1, "C'era una volta", New Byte() {9, 8}, "v.avi", Nothing)
         Tabella.Update(Pagine.libri)
+        ' The pages come back in page order.
+        Tabella.Fill(Pagine.libri)
+        Assert.Equal({1S, 2S}, {Pagine.libri(0).numero_pagina, Pagine.libri(1).numero_pagina})
         Pagine.libri(0).testo_pagina = "Cambiato"
         Pagine.libri(1).Delete()
         Tabella.Update(Pagine.libri)
