@@ -1,5 +1,5 @@
 ' Stand-in for DirectShowLib's filter graph and the interfaces the video form uses: a renderer
-' that keeps the run/pause/stop state, volume, video window owner, placement and full screen mode,
+' that keeps the run/pause/stop state, volume, message drain and full screen mode,
 ' and a position that runs with the clock up to the clip's duration. The duration and frame size
 ' come from an AVI file's avih header; other files play 10 seconds with no known frame size.
 ' Methods return HRESULTs (0 = S_OK).
@@ -13,10 +13,6 @@ Public Enum FilterState
     Stopped = 0
     Paused = 1
     Running = 2
-End Enum
-
-Public Enum EventCode
-    Complete = 1
 End Enum
 
 <Flags>
@@ -44,23 +40,18 @@ Public Interface IMediaControl
 End Interface
 
 Public Interface IMediaEventEx
-    Function GetEvent(ByRef lEventCode As EventCode, ByRef lParam1 As IntPtr, ByRef lParam2 As IntPtr, msTimeout As Integer) As Integer
-    Function FreeEventParams(lEvCode As EventCode, lParam1 As IntPtr, lParam2 As IntPtr) As Integer
     Function SetNotifyWindow(hwnd As IntPtr, lMsg As Integer, lInstanceData As IntPtr) As Integer
 End Interface
 
 Public Interface IVideoWindow
     Function put_WindowStyle(windowStyle As WindowStyle) As Integer
     Function put_Visible(visible As OABool) As Integer
-    Function get_Visible(ByRef visible As OABool) As Integer
     Function put_Owner(owner As IntPtr) As Integer
-    Function get_Owner(ByRef owner As IntPtr) As Integer
     Function put_MessageDrain(drain As IntPtr) As Integer
     Function get_MessageDrain(ByRef drain As IntPtr) As Integer
     Function put_FullScreenMode(fullScreenMode As OABool) As Integer
     Function get_FullScreenMode(ByRef fullScreenMode As OABool) As Integer
     Function SetWindowPosition(left As Integer, top As Integer, width As Integer, height As Integer) As Integer
-    Function GetWindowPosition(ByRef left As Integer, ByRef top As Integer, ByRef width As Integer, ByRef height As Integer) As Integer
 End Interface
 
 Public Interface IBasicAudio
@@ -72,40 +63,32 @@ Public Interface IBasicVideo
     Function GetVideoSize(ByRef pWidth As Integer, ByRef pHeight As Integer) As Integer
 End Interface
 
-''' <summary>Times in 100 ns units.</summary>
 Public Interface IMediaSeeking
-    Function GetDuration(ByRef pDuration As Long) As Integer
-    Function GetCurrentPosition(ByRef pCurrent As Long) As Integer
 End Interface
 
 ''' <summary>Times in seconds.</summary>
 Public Interface IMediaPosition
     Function get_Duration(ByRef plength As Double) As Integer
     Function get_CurrentPosition(ByRef pllTime As Double) As Integer
-    Function put_CurrentPosition(llTime As Double) As Integer
 End Interface
 
 Public Interface IVideoFrameStep
-    Function CanStep(bMultiple As Integer, pStepObject As Object) As Integer
 End Interface
 
 Public Class FilterGraph
     Implements IGraphBuilder, IMediaControl, IMediaEventEx, IVideoWindow, IBasicAudio, IBasicVideo, IMediaSeeking, IMediaPosition, IVideoFrameStep
 
-    Const E_ABORT As Integer = &H80004004, VFW_E_NO_INTERFACE As Integer = &H80040215, FILE_NOT_FOUND As Integer = &H80070002
+    Const VFW_E_NO_INTERFACE As Integer = &H80040215, FILE_NOT_FOUND As Integer = &H80070002
     Private Durata As Double, LarghezzaVideo, AltezzaVideo As Integer
     Private Stato As FilterState = FilterState.Stopped
-    Private Inizio As Double ' position when the clock was last reset
     Private ReadOnly Orologio As New Stopwatch ' runs only while Running
-    Private Completato As Boolean
     Private Volume As Integer
-    Private Proprietario, Drenaggio As IntPtr
-    Private Visibile As OABool = OABool.True, SchermoIntero As OABool = OABool.False
-    Private Sinistra, Alto, Larghezza, Altezza As Integer
+    Private Drenaggio As IntPtr
+    Private SchermoIntero As OABool = OABool.False
 
     Private ReadOnly Property Posizione As Double
         Get
-            Return Math.Min(Durata, Inizio + Orologio.Elapsed.TotalSeconds)
+            Return Math.Min(Durata, Orologio.Elapsed.TotalSeconds)
         End Get
     End Property
 
@@ -150,20 +133,6 @@ Public Class FilterGraph
         Return 0
     End Function
 
-    ''' <summary>The one event is Complete, once the running clip reaches its end; otherwise E_ABORT (no event).</summary>
-    Public Function GetEvent(ByRef lEventCode As EventCode, ByRef lParam1 As IntPtr, ByRef lParam2 As IntPtr, msTimeout As Integer) As Integer Implements IMediaEventEx.GetEvent
-        If Completato OrElse Stato <> FilterState.Running OrElse Posizione < Durata Then Return E_ABORT
-        Completato = True
-        lEventCode = EventCode.Complete
-        lParam1 = IntPtr.Zero
-        lParam2 = IntPtr.Zero
-        Return 0
-    End Function
-
-    Public Function FreeEventParams(lEvCode As EventCode, lParam1 As IntPtr, lParam2 As IntPtr) As Integer Implements IMediaEventEx.FreeEventParams
-        Return 0
-    End Function
-
     Public Function SetNotifyWindow(hwnd As IntPtr, lMsg As Integer, lInstanceData As IntPtr) As Integer Implements IMediaEventEx.SetNotifyWindow
         Return 0
     End Function
@@ -173,22 +142,10 @@ Public Class FilterGraph
     End Function
 
     Public Function put_Visible(visible As OABool) As Integer Implements IVideoWindow.put_Visible
-        Visibile = visible
-        Return 0
-    End Function
-
-    Public Function get_Visible(ByRef visible As OABool) As Integer Implements IVideoWindow.get_Visible
-        visible = Visibile
         Return 0
     End Function
 
     Public Function put_Owner(owner As IntPtr) As Integer Implements IVideoWindow.put_Owner
-        Proprietario = owner
-        Return 0
-    End Function
-
-    Public Function get_Owner(ByRef owner As IntPtr) As Integer Implements IVideoWindow.get_Owner
-        owner = Proprietario
         Return 0
     End Function
 
@@ -213,12 +170,6 @@ Public Class FilterGraph
     End Function
 
     Public Function SetWindowPosition(left As Integer, top As Integer, width As Integer, height As Integer) As Integer Implements IVideoWindow.SetWindowPosition
-        Sinistra = left : Alto = top : Larghezza = width : Altezza = height
-        Return 0
-    End Function
-
-    Public Function GetWindowPosition(ByRef left As Integer, ByRef top As Integer, ByRef width As Integer, ByRef height As Integer) As Integer Implements IVideoWindow.GetWindowPosition
-        left = Sinistra : top = Alto : width = Larghezza : height = Altezza
         Return 0
     End Function
 
@@ -240,16 +191,6 @@ Public Class FilterGraph
         Return 0
     End Function
 
-    Public Function GetDuration(ByRef pDuration As Long) As Integer Implements IMediaSeeking.GetDuration
-        pDuration = CLng(Durata * 10000000)
-        Return 0
-    End Function
-
-    Public Function GetCurrentPosition(ByRef pCurrent As Long) As Integer Implements IMediaSeeking.GetCurrentPosition
-        pCurrent = CLng(Posizione * 10000000)
-        Return 0
-    End Function
-
     Public Function get_Duration(ByRef plength As Double) As Integer Implements IMediaPosition.get_Duration
         plength = Durata
         Return 0
@@ -258,16 +199,5 @@ Public Class FilterGraph
     Public Function get_CurrentPosition(ByRef pllTime As Double) As Integer Implements IMediaPosition.get_CurrentPosition
         pllTime = Posizione
         Return 0
-    End Function
-
-    Public Function put_CurrentPosition(llTime As Double) As Integer Implements IMediaPosition.put_CurrentPosition
-        Inizio = llTime
-        Completato = False
-        If Stato = FilterState.Running Then Orologio.Restart() Else Orologio.Reset()
-        Return 0
-    End Function
-
-    Public Function CanStep(bMultiple As Integer, pStepObject As Object) As Integer Implements IVideoFrameStep.CanStep
-        Return If(LarghezzaVideo > 0, 0, 1)
     End Function
 End Class
