@@ -118,28 +118,19 @@ Public Module Ambiente
         Next
     End Sub
 
-    ''' <summary>Presses and releases Chiave: the messages go through the program's message loop and
-    ''' filters, as the keyboard's do.</summary>
-    Public Sub Tasto(ByVal Finestra As Control, ByVal Chiave As Keys)
-        Posta(Finestra, &H100, New IntPtr(Chiave), IntPtr.Zero)
-        Posta(Finestra, &H101, New IntPtr(Chiave), IntPtr.Zero)
+    ''' <summary>A key pressed and released, through the message filters as the keyboard hooks see it.</summary>
+    Public Sub Tasto(ByVal Chiave As Keys)
+        For Each Messaggio As Integer In {&H100, &H101}
+            Application.FilterMessage(Message.Create(IntPtr.Zero, Messaggio, New IntPtr(Chiave), IntPtr.Zero))
+        Next
         Pompa(100)
     End Sub
 
-    ''' <summary>A left click in the middle of Bersaglio, through the message loop.</summary>
-    Public Sub Clic(ByVal Bersaglio As Control)
-        Dim Punto As New IntPtr((Bersaglio.Height \ 2) << 16 Or (Bersaglio.Width \ 2))
-        Posta(Bersaglio, &H201, New IntPtr(1), Punto)
-        Posta(Bersaglio, &H202, IntPtr.Zero, Punto)
-        Pompa(100)
-    End Sub
-
-    Private Sub Posta(ByVal Finestra As Control, ByVal Messaggio As Integer, ByVal WParam As IntPtr, ByVal LParam As IntPtr)
-        Dim Piattaforma As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
-        Dim TipoMessaggio As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.Msg")
-        Piattaforma.GetMethod("PostMessage", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic, Nothing,
-                              {GetType(IntPtr), TipoMessaggio, GetType(IntPtr), GetType(IntPtr)}, Nothing).
-            Invoke(Nothing, {Finestra.Handle, [Enum].ToObject(TipoMessaggio, Messaggio), WParam, LParam})
+    ''' <summary>A real left click (xdotool) at the fractions X, Y of the control's size.</summary>
+    Public Sub Clic(ByVal C As Control, Optional ByVal X As Double = 0.5, Optional ByVal Y As Double = 0.5)
+        Dim Punto As Point = C.PointToScreen(New Point(CInt(C.Width * X), CInt(C.Height * Y)))
+        Process.Start("xdotool", $"mousemove {Punto.X} {Punto.Y} click 1").WaitForExit()
+        Pompa(300)
     End Sub
 
     ''' <summary>Closes every open form and lets the closing run.</summary>

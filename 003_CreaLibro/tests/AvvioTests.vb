@@ -52,7 +52,7 @@ Public Class AvvioTests
     Public Sub ITastiBeLApronoLaBiblioteca(ByVal Chiave As Keys)
         SulloSchermo(Sub()
                          Dim A As FormAvvio = Avvia()
-                         Tasto(A, Chiave)
+                         Tasto(Chiave)
                          Assert.True(Attendi(Function() Aperta(Of FormBiblioteca)() IsNot Nothing))
                      End Sub)
     End Sub
@@ -66,11 +66,11 @@ Public Class AvvioTests
                          Impostazioni.ScansioneProfiloPulsante = ProfiloPulsante
                          Dim A As FormAvvio = Avvia()
                          Assert.Equal(2, Evidenziato(A))
-                         Tasto(A, Keys.Space)
+                         Tasto(Keys.Space)
                          Assert.Equal(3, Evidenziato(A))
-                         Tasto(A, Keys.Space)
+                         Tasto(Keys.Space)
                          Assert.Equal(1, Evidenziato(A))
-                         Tasto(A, Keys.Enter)
+                         Tasto(Keys.Enter)
                          Assert.True(Attendi(Function() Aperta(Of FormBiblioteca)() IsNot Nothing))
                      End Sub)
     End Sub
@@ -83,7 +83,7 @@ Public Class AvvioTests
                          Dim A As FormAvvio = Avvia()
                          Assert.True(Attendi(Function() Evidenziato(A) = 3))
                          Assert.True(Attendi(Function() Evidenziato(A) = 1))
-                         Tasto(A, Keys.Space)
+                         Tasto(Keys.Space)
                          Assert.True(Attendi(Function() Aperta(Of FormBiblioteca)() IsNot Nothing))
                      End Sub)
     End Sub

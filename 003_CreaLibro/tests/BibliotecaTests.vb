@@ -53,13 +53,6 @@ Public Class BibliotecaTests
         Pompa(300)
     End Sub
 
-    ''' <summary>A real click (xdotool) at the fractions x, y of the control's size.</summary>
-    Private Shared Sub Clic(c As Control, Optional x As Double = 0.5, Optional y As Double = 0.5)
-        Dim p = c.PointToScreen(New Point(CInt(c.Width * x), CInt(c.Height * y)))
-        Process.Start("xdotool", $"mousemove {p.X} {p.Y} click 1").WaitForExit()
-        Pompa(300)
-    End Sub
-
     ''' <summary>Waits for the reading room, then checks the book in use, its page count and libro.xml.</summary>
     Private Shared Sub LibroAperto(Nome As String, Pagine As Integer)
         Assert.True(Attendi(Function() Aperta(Of FormLibro)() IsNot Nothing AndAlso Aperta(Of FormBiblioteca)() Is Nothing))

@@ -52,21 +52,6 @@ Public Class LibroTests
         Return Libro
     End Function
 
-    ''' <summary>A key pressed and released, through the message filter as the hooks see it.</summary>
-    Private Shared Sub Tasto(ByVal Chiave As Keys)
-        For Each Messaggio As Integer In {&H100, &H101}
-            Application.FilterMessage(Message.Create(IntPtr.Zero, Messaggio, New IntPtr(Chiave), IntPtr.Zero))
-        Next
-        Pompa(50)
-    End Sub
-
-    ''' <summary>A real left click in the middle of C.</summary>
-    Private Shared Sub Clic(ByVal C As Control)
-        Dim Punto As Point = C.PointToScreen(New Point(C.Width \ 2, C.Height \ 2))
-        Process.Start("xdotool", "mousemove " & Punto.X & " " & Punto.Y & " click 1").WaitForExit()
-        Pompa(200)
-    End Sub
-
     Private Shared Sub Vero(ByVal Condizione As Func(Of Boolean), Optional ByVal Messaggio As String = "", Optional ByVal Millisecondi As Integer = 5000)
         Assert.True(Attendi(Condizione, Millisecondi), Messaggio)
     End Sub
