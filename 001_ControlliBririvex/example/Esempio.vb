@@ -29,6 +29,7 @@ Module Esempio
     Dim Finestra As New FormEsempio With {.Text = "ControlliBririvex", .ClientSize = New Size(800, 940)}
     WithEvents Immagini As New ControlloAbbinaImmagineTesto With {.Size = New Size(800, 401)}
     WithEvents Verticale As New AbbinaLabelVerticale With {.Top = 401, .Size = New Size(624, 538)}
+    WithEvents Chiusura As New Timer With {.Interval = 100}
 
     Sub Main(ByVal Args As String())
         If Args.Length > 0 Then Modo = CInt(Args(0))
@@ -65,7 +66,14 @@ Module Esempio
         If Esattezza Then Giuste += 1
         ' A scan over a finished exercise would find no visible word and never end.
         If Giuste = 3 Then Immagini.DisattivaScansioneAutomatica()
-        If Giuste = 6 Then Finestra.Close()
+        ' A drop answers inside DoDragDrop, whose loop may swallow the quit of a window closed there:
+        ' the window closes from a timer, once the drop has returned.
+        If Giuste = 6 Then Chiusura.Start()
+    End Sub
+
+    Private Sub Chiusura_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Chiusura.Tick
+        Chiusura.Stop()
+        Finestra.Close()
     End Sub
 
     Private Sub Immagini_Risposta(ByVal Esattezza As Boolean) Handles Immagini.Risposta

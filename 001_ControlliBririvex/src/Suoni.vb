@@ -11,6 +11,13 @@ Public Class Suoni
     Public Sub Play()
         Lettore.Stop()
         Lettore.SoundLocation = FileName
+        ' A file that cannot be opened plays nothing. Loaded here, its error reaches this Try and
+        ' not the worker thread that Play would load it on.
+        Try
+            Lettore.Load()
+        Catch
+            Return
+        End Try
         Lettore.Play()
     End Sub
 

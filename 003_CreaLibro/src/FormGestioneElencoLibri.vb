@@ -408,6 +408,7 @@ Public Class FormGestioneElencoLibri
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("Titolo libro") = NomeCartella
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("nomeMDB_Cartella") = NomeCartella
             Me.Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("biblioteca") = True
+            Me.Elenco_libriBindingSource.EndEdit()
             Archivio.Close()
 
             My.Application.DoEvents()

@@ -356,15 +356,18 @@ Partial Public Class FormGestionePagineLibro
     Private Sub ButtonSu_Click(sender As Object, e As System.EventArgs) Handles ButtonSu.Click
         Dim numero As Integer
         Dim position As Integer
+        Dim altra As Object
         PagineLibroModificate = True
         position = LibriBindingSource.Position
         numero = LibriBindingSource(position)("numero_pagina")
         ' Page 1 cannot move up. The swap assumes the row above has number numero - 1.
         If numero > 1 Then
+            ' The row above is taken first: once sorted, a changed number re-sorts the list.
+            altra = LibriBindingSource(position - 1)
             'diminuisco di 1 il numero
             LibriBindingSource(position)("numero_pagina") = numero - 1
             'aumento di uno l'altro
-            LibriBindingSource(position - 1)("numero_pagina") = numero
+            altra("numero_pagina") = numero
             LibriBindingSource.EndEdit()
             position = position - 1
             ' Re-sorting puts the swapped rows back in page order.
@@ -381,15 +384,17 @@ Partial Public Class FormGestionePagineLibro
     Private Sub ButtonGiu_Click(sender As System.Object, e As System.EventArgs) Handles ButtonGiu.Click
         Dim numero As Integer
         Dim position As Integer
+        Dim altra As Object
         PagineLibroModificate = True
         position = LibriBindingSource.Position
         numero = LibriBindingSource(position)("numero_pagina")
         ' The last page, whose number equals Count, cannot move down.
         If numero < LibriBindingSource.Count Then
+            altra = LibriBindingSource(position + 1)
             'aumento di 1 il numero
             LibriBindingSource(position)("numero_pagina") = numero + 1
             'dimunisco di 1 l'altro
-            LibriBindingSource(position + 1)("numero_pagina") = numero
+            altra("numero_pagina") = numero
             LibriBindingSource.EndEdit()
             position = position + 1
             LibriBindingSource.Sort = "numero_pagina"

@@ -96,6 +96,7 @@ Public Class FormLibro
             Case Keys.V
                 If ButtonVideo.Visible Then
                     TimerAvviaVideo.Start()
+                    ControlloTastiera.Enabled = False
                 End If
         End Select
         ' Step scanning: Space moves the highlight, wrapping 7 to 1, and Enter runs the

@@ -197,12 +197,13 @@ Public Class GestionePagineTests
         Prova(Sub(F)
             F.TabControl1.SelectedTab = F.TabPageRiordinaPagine
             Riga(F.LibriDataGridView1, 2, F.ButtonSu)
-            Riga(F.LibriDataGridView1, 0, F.ButtonGiu)
+            Riga(F.LibriDataGridView1, 1, F.ButtonSu)
+            Riga(F.LibriDataGridView1, 0, F.ButtonGiu) ' once sorted, each change re-sorts the rows
             Rispondi(Premi(DialogResult.OK), Premi(DialogResult.OK))
             Riga(F.LibriDataGridView1, 2, F.ButtonGiu)
             Riga(F.LibriDataGridView1, 0, F.ButtonSu)
             F.EsciToolStripMenuItem.PerformClick()
-            Assert.Equal("1:ff0000ff 2:ffff0000 3:ff00ff00", Ordine())
+            Assert.Equal("1:ffff0000 2:ff0000ff 3:ff00ff00", Ordine())
         End Sub, Color.Red, Color.Lime, Color.Blue)
     End Sub
 

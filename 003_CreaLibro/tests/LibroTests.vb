@@ -130,7 +130,8 @@ Public Class LibroTests
             Vero(Function() Not Lettura().Visible, "a second Leggi stops")
             Tasto(Keys.A)
             Pagina(Libro, "pagg. 2 - 3")
-            Clic(Libro.ButtonLeggi)
+            File.Delete(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "Prova_audio/verso.wav")
+            Clic(Libro.ButtonLeggi) ' a sound file that is not there plays nothing
             Assert.EndsWith("Prova_audio\verso.wav", CStr(Campo(Libro, "Suono").FileName))
             Pompa(500)
             Assert.False(Lettura().Visible, "a page with a sound is not read")
@@ -303,8 +304,10 @@ Public Class LibroTests
                 Vero(Function() l.ButtonVideo.Visible)
                 Tasto(Keys.V)
                 Vero(Function() Video() IsNot Nothing)
-                Tasto(Keys.Escape) ' closes the video first
-                Assert.True(Video() Is Nothing AndAlso l.Visible)
+                Tasto(Keys.Escape) ' the video's key alone: the book's keys are off
+                Assert.True(Video() IsNot Nothing AndAlso l.Visible)
+                Tasto(Keys.C)
+                Vero(Function() Video() Is Nothing)
                 Tasto(Keys.Escape)
             End Sub)
             Assert.Empty(DialoghiInattesi)
