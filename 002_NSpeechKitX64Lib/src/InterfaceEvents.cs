@@ -119,10 +119,21 @@ namespace NSpeechKitX64Lib {
         }
 
         /// <summary>
-        /// Only suppresses finalization. Helpers stay advised until they are removed through the
-        /// remove methods.
+        /// Unadvises the helpers still in the list and releases the connection point.
         /// </summary>
         public void Dispose() {
+            Monitor.Enter(this);
+            try {
+                if (this.m_ConnectionPoint != null) {
+                    foreach (_INChantAudioEvents_SinkHelper helper in this.m_aEventSinkHelpers) this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    if (Marshal.IsComObject(this.m_ConnectionPoint)) Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally {
+                Monitor.Exit(this);
+            }
             GC.SuppressFinalize(this);
         }
 
@@ -221,6 +232,18 @@ namespace NSpeechKitX64Lib {
         }
 
         public void Dispose() {
+            Monitor.Enter(this);
+            try {
+                if (this.m_ConnectionPoint != null) {
+                    foreach (_INChantTTSEvents_SinkHelper helper in this.m_aEventSinkHelpers) this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    if (Marshal.IsComObject(this.m_ConnectionPoint)) Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally {
+                Monitor.Exit(this);
+            }
             GC.SuppressFinalize(this);
         }
 
@@ -425,6 +448,18 @@ namespace NSpeechKitX64Lib {
         }
 
         public void Dispose() {
+            Monitor.Enter(this);
+            try {
+                if (this.m_ConnectionPoint != null) {
+                    foreach (_INChantSREvents_SinkHelper helper in this.m_aEventSinkHelpers) this.m_ConnectionPoint.Unadvise(helper.m_dwCookie);
+                    if (Marshal.IsComObject(this.m_ConnectionPoint)) Marshal.ReleaseComObject(this.m_ConnectionPoint);
+                    this.m_ConnectionPoint = null;
+                    this.m_aEventSinkHelpers = null;
+                }
+            }
+            finally {
+                Monitor.Exit(this);
+            }
             GC.SuppressFinalize(this);
         }
 
