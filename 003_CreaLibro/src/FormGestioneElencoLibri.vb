@@ -296,6 +296,7 @@ Public Class FormGestioneElencoLibri
         End Try
 
 
+        ImmagineCopertina.Close()
         ImmagineCopertina = Nothing
     End Sub
 
@@ -492,7 +493,7 @@ Public Class FormGestioneElencoLibri
 
             For Each nomefile In infocartellaAudio.GetFiles _
                 ("*.*", IO.SearchOption.AllDirectories)
-                Archivio.Add(NomeCartellaInternaLibro & "\" & nomefile.Name, nomefile.Name)
+                Archivio.Add(nomefile.FullName, nomefile.Name)
             Next
         End If
 
@@ -507,7 +508,7 @@ Public Class FormGestioneElencoLibri
 
             For Each nomefilevideo In infocartellaVideo.GetFiles _
                 ("*.*", IO.SearchOption.AllDirectories)
-                Archivio.Add(NomeCartellaInternaLibro & "\" & nomefilevideo.Name, nomefilevideo.Name)
+                Archivio.Add(nomefilevideo.FullName, nomefilevideo.Name)
             Next
         End If
 
@@ -543,6 +544,9 @@ Public Class FormGestioneElencoLibri
 
     Private Sub ButtonPagineLibro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPagineLibro.Click
         FormGestionePagineLibro.LibroDaModificare = Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("nomeMDB_Cartella")
+        If ElencoLibriModificato = True Then
+            SalvaElencoLibri()
+        End If
         FormGestionePagineLibro.Show()
 
         Me.Close()

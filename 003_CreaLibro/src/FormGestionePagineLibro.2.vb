@@ -97,7 +97,12 @@ Partial Public Class FormGestionePagineLibro
 
 		' The database is saved before the cover is copied, so the cover comes from stored rows.
 		If PagineLibroModificate = True Then
-			SalvaDbLibro()
+			Try
+				SalvaDbLibro()
+			Catch exDb As Exception
+				Enabled = True
+				Throw
+			End Try
 		End If
 		
 		' Se esiste una copertina allora =>
@@ -154,10 +159,11 @@ Partial Public Class FormGestionePagineLibro
 			' a path separator.
 			PaginaLayout.AxImageKitPaginaLibro.File.FileName = NomeCartellaCopertine & Format(Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ID").ToString() & ".png", "")
 
-			Dim res As Boolean = PaginaLayout.AxImageKitPaginaLibro.File.SaveFile(SaveFileConstants.FILE_SAVE_TIFF_GROUP4)
+			Dim res As Boolean = PaginaLayout.AxImageKitPaginaLibro.File.SaveFile(SaveFileConstants.FILE_SAVE_PNG)
 
 		Catch e As Exception
 		End Try
+		PaginaLayout.Close()
 		PaginaLayout = Nothing
 	End Sub
 
@@ -280,6 +286,7 @@ Partial Public Class FormGestionePagineLibro
 		'---------------------------------------------------------------------------------------
 		Application.DoEvents()
 
+		PaginaLayout.Close()
 		PaginaLayout = Nothing
 
 	End Sub
@@ -328,6 +335,7 @@ Partial Public Class FormGestionePagineLibro
 			' per poter eseguire I COMANDI della interfaccia ;+)
 			System.Windows.Forms.Application.DoEvents()
 		Next
+		PaginaLayout.Close()
 		PaginaLayout = Nothing
 
 	End Sub

@@ -377,7 +377,7 @@ Partial Public Class FormGestionePagineLibro
             LibriBindingSource.Position = position + 1
             LibriBindingSource.Position = position
         Else
-            MsgBox("")
+            MsgBox("La prima pagina non può salire")
         End If
     End Sub
 
@@ -401,7 +401,7 @@ Partial Public Class FormGestionePagineLibro
             LibriBindingSource.Position = position - 1
             LibriBindingSource.Position = position
         Else
-            MsgBox("")
+            MsgBox("L'ultima pagina non può scendere")
         End If
     End Sub
 #End Region

@@ -64,7 +64,7 @@ Partial Public Class FormGestionePagineLibro
                 NomeTmp = ModuloImpostazioni.NomeCartellaTemporanea & "CreaLibro_ridim_" & PuntoTmp.ToString.Trim & ".png"
             End While
 
-            Immagine2.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Jpeg)
+            Immagine2.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
             ' Disposing the bitmap loaded from the chosen file releases the lock GDI+ holds on
             ' that file while the bitmap is alive.
             ImmVideo.Dispose()
@@ -83,6 +83,7 @@ Partial Public Class FormGestionePagineLibro
         PictureBoxCopiaImmagine.Location = AxImageKitPaginaLibro.Location
         ' The preview shows the snapshot written by SalvaPaginaInLavoro. That method must run
         ' earlier in this handler, because it sets NomeImmagineInLavoro.
+        If PictureBoxCopiaImmagine.Image IsNot Nothing Then PictureBoxCopiaImmagine.Image.Dispose()
         PictureBoxCopiaImmagine.Image = System.Drawing.Bitmap.FromFile(NomeImmagineInLavoro)
 
         ' The target tab is added and selected before the current tab is removed. The Contains
@@ -196,6 +197,7 @@ Partial Public Class FormGestionePagineLibro
 
         ' This copies the current page, which is the layering target, into a handle. A nonzero
         ' HandlePerIncollare must be released with FreeMemory and reset to 0.
+        If HandlePerIncollare <> 0 Then AxImageKitPaginaLibro.FreeMemory(HandlePerIncollare)
         HandlePerIncollare = AxImageKitPaginaLibro.CopyImage(AxImageKitPaginaLibro.ImageHandle)
 
         Dim TrasparenzaAbilitata As Boolean
@@ -224,12 +226,18 @@ Partial Public Class FormGestionePagineLibro
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
         AxImageKitPaginaLibro.File.LoadFile(0)
 
-        ' Only images whose ImageKind is 1 are layered. Any other kind frees the image just loaded
-        ' and stops the paste.
+        ' Only images whose ImageKind is 1 are layered. Any other kind frees the image just loaded,
+        ' puts the copied page back with the page tab and stops the paste.
         If AxImageKitPaginaLibro.ImageKind <> 1 Then
 
             'libera la memoria per l'immagine
             AxImageKitPaginaLibro.FreeMemory(AxImageKitPaginaLibro.ImageHandle)
+            AxImageKitPaginaLibro.ImageHandle = HandlePerIncollare
+            HandlePerIncollare = 0
+            AxImageKitPaginaLibro.Display(2)
+            TabControl1.TabPages.Add(TabPagePaginaLibro)
+            TabControl1.SelectedTab = TabPagePaginaLibro
+            If TabControl1.TabPages.Contains(TabPageTemp) Then TabControl1.TabPages.Remove(TabPageTemp)
 
             Dim MsgErrManipolazione As String = "Immagine non supportata per questa operazione"
             MsgBox(MsgErrManipolazione, vbCritical + vbOKOnly, "Azione annullata")
@@ -358,7 +366,7 @@ Partial Public Class FormGestionePagineLibro
             NomeTmp = ModuloImpostazioni.NomeCartellaTemporanea & "CreaLibro_ridim_" & PuntoTmp.ToString.Trim & ".png"
         End While
 
-        Immagine2.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Jpeg)
+        Immagine2.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
         ImmVideo.Dispose()
         MappaBitsMemoria.Dispose()
         Immagine2.Dispose()
@@ -370,6 +378,7 @@ Partial Public Class FormGestionePagineLibro
         Me.Cursor = Cursors.Default
         AxImageKitPaginaLibro.Edit.Modify()
 
+        If HandlePerIncollare <> 0 Then AxImageKitPaginaLibro.FreeMemory(HandlePerIncollare)
         HandlePerIncollare = AxImageKitPaginaLibro.CopyImage(AxImageKitPaginaLibro.ImageHandle)
 
         'carica l'immagine ridimensionata in memoria
@@ -639,7 +648,7 @@ Partial Public Class FormGestionePagineLibro
 
         'cerca il nome della nuova pagina
         Dim MioNome As String = ModuloImpostazioni.NomeCartellaTemporanea & "CreaLibro_testo_" & mioPunto.ToString.Trim
-        While File.Exists(MioNome)
+        While File.Exists(MioNome & ".png")
             mioPunto += 1
             MioNome = ModuloImpostazioni.NomeCartellaTemporanea & "CreaLibro_testo_" & mioPunto.ToString.Trim
         End While
@@ -673,6 +682,7 @@ Partial Public Class FormGestionePagineLibro
         NomeImmagineDaIncollare = NomeFileTmp
 
         'recupera la prima immagine in memoria (quella di sfondo)
+        If HandlePerIncollare <> 0 Then AxImageKitPaginaLibro.FreeMemory(HandlePerIncollare)
         HandlePerIncollare = AxImageKitPaginaLibro.CopyImage(AxImageKitPaginaLibro.ImageHandle)
 
         'carica l'immagine del testo in memoria
@@ -710,6 +720,7 @@ Partial Public Class FormGestionePagineLibro
         PictureBoxCopiaImmagine.Enabled = False
         PictureBoxCopiaImmagine.Size = AxImageKitPaginaLibro.Size
         PictureBoxCopiaImmagine.Location = AxImageKitPaginaLibro.Location
+        If PictureBoxCopiaImmagine.Image IsNot Nothing Then PictureBoxCopiaImmagine.Image.Dispose()
         PictureBoxCopiaImmagine.Image = System.Drawing.Bitmap.FromFile(NomeImmagineInLavoro)
 
         TabControl1.TabPages.Add(TabPageTemp)

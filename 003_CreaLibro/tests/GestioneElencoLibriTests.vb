@@ -146,6 +146,7 @@ Public Class GestioneElencoLibriTests
                          Using Immagine As New Bitmap(New MemoryStream(File.ReadAllBytes(Copertina)))
                              Assert.Equal(Color.Blue.ToArgb(), Immagine.GetPixel(20, 30).ToArgb())
                          End Using
+                         Assert.Empty(Application.OpenForms.OfType(Of FormPaginaLayoutAX)())
                          CambiaCella(f, f.BibliotecaDataGridViewCheckBoxColumn, False)
                          Assert.False(File.Exists(Copertina))
                          CambiaCella(f, f.TitoloLibroDataGridViewTextBoxColumn, "Dopo")
@@ -258,12 +259,15 @@ Public Class GestioneElencoLibriTests
     End Sub
 
     <Fact>
-    Public Sub Pagine_AprePaginaDelLibroScelto()
+    Public Sub Pagine_SalvaLeModificheEApreIlLibroScelto()
         SulloSchermo(Sub()
                          Dim f = Apri()
                          NuovoLibro(f, "Primo")
                          NuovoLibro(f, "Secondo")
+                         f.ButtonModificaLibri.PerformClick()
+                         CambiaCella(f, f.TitoloLibroDataGridViewTextBoxColumn, "Cambiato")
                          f.ButtonPagineLibro.PerformClick()
+                         Assert.Equal("Cambiato", Salvati()(1).Titolo_libro)
                          Assert.True(Attendi(Function() Aperta(Of FormGestionePagineLibro)() IsNot Nothing))
                          Assert.Equal("Secondo_1", Aperta(Of FormGestionePagineLibro)().LibroDaModificare)
                          Assert.True(f.IsDisposed)

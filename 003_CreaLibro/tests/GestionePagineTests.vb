@@ -409,10 +409,15 @@ Public Class GestionePagineTests
     End Sub
 
     <Fact>
-    Public Sub LaCopertinaEQuellaDellaPagina1ESenzaBibliotecaNonHaFile()
+    Public Sub UnSalvataggioFallitoLasciaIlFormUsabile_LaCopertinaEQuellaDellaPagina1ESenzaBibliotecaNonHaFile()
         Prova(Sub(F)
             F.TabControl1.SelectedTab = F.TabPageRiordinaPagine
             Riga(F.LibriDataGridView1, 1, F.ButtonSu)
+            Dim Libro As String = NomeCartellaDataBaseLibriUtente & "prova.mdb"
+            File.Move(Libro, Libro & ".via")
+            Assert.ThrowsAny(Of Exception)(Sub() F.EsciToolStripMenuItem.PerformClick())
+            Assert.True(F.Enabled AndAlso F.Visible)
+            File.Move(Libro & ".via", Libro)
             F.EsciToolStripMenuItem.PerformClick()
             F = CreaLibro.My.MyProject.Forms.FormGestionePagineLibro
             F.LibroDaModificare = "prova"
