@@ -172,8 +172,8 @@ Public Class AbbinaLabelVerticale
                 EtichetteMobili(VI).Text = ValoreTesto(I, 1)
             Else
                 StringaValore1 = ValoreTesto(I, 0)
-                ' Every occurrence of the answer in the sentence becomes the blank, and the drop
-                ' handler fills "_____" back in.
+                ' Every occurrence of the answer in the sentence becomes the blank, and a correct
+                ' pair (dropped, clicked or confirmed) fills "_____" back in.
                 StringaValore1 = StringaValore1.Replace(ValoreTesto(I, 1), "_____")
                 EtichetteFerme(I).Text = StringaValore1
                 EtichetteFerme(I).Tag = ValoreTesto(I, 1)
@@ -309,13 +309,15 @@ Public Class AbbinaLabelVerticale
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreSfondoTesto
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).ForeColor = m_ColoreTesto
         ' Steps forward, wrapping from the last visible index to 0 and skipping hidden labels,
-        ' which are the ones already matched.
+        ' which are the ones already matched. Once all are matched it stops after one round.
+        Dim Passi As Integer = 0
         Do
             m_PulsanteControlloMobileSelezionato += 1
             If m_PulsanteControlloMobileSelezionato = m_NumeroEtichetteVisibili Then
                 m_PulsanteControlloMobileSelezionato = 0
             End If
-        Loop While EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
+            Passi += 1
+        Loop While EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False And Passi < m_NumeroEtichetteVisibili
 
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreScansione
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).ForeColor = m_ColoreTestoScansione
@@ -326,12 +328,14 @@ Public Class AbbinaLabelVerticale
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreSfondoTesto
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).ForeColor = m_ColoreTesto
         ' Works like CasellaGiu in reverse, and going below 0 wraps to the last visible index.
+        Dim Passi As Integer = 0
         Do
             m_PulsanteControlloMobileSelezionato -= 1
             If m_PulsanteControlloMobileSelezionato < 0 Then
                 m_PulsanteControlloMobileSelezionato = m_NumeroEtichetteVisibili - 1
             End If
-        Loop While EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
+            Passi += 1
+        Loop While EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False And Passi < m_NumeroEtichetteVisibili
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreScansione
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).ForeColor = m_ColoreTestoScansione
     End Sub
@@ -354,7 +358,11 @@ Public Class AbbinaLabelVerticale
 
             If sender.Text = EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag Then
 
-                EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text &= " - " & sender.Text
+                If m_UtilizzaFrasi = False Then
+                    EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text &= " - " & sender.Text
+                Else
+                    EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text = EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text.Replace("_____", sender.Text)
+                End If
                 sender.Visible = False
 
                 EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag = ""
@@ -436,7 +444,11 @@ Public Class AbbinaLabelVerticale
         If m_SelezionataMobile Then
             If sender.tag = EtichetteMobili(m_PulsanteControlloMobileSelezionato).Text Then
                 EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
-                sender.Text = sender.Text & " - " & sender.tag
+                If m_UtilizzaFrasi = False Then
+                    sender.Text = sender.Text & " - " & sender.tag
+                Else
+                    sender.Text = sender.Text.replace("_____", sender.tag)
+                End If
                 sender.Tag = ""
                 RaiseEvent Risposta(True)
                 EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreSfondoTesto
@@ -462,9 +474,15 @@ Public Class AbbinaLabelVerticale
     ''' one.
     ''' </summary>
     Public Sub ConfermaAbbinamento()
+        ' Past the last visible fixed label every pair is matched, and there is nothing left to compare.
+        If m_PulsanteControlloFermoSelezionato >= m_NumeroEtichetteVisibili Then Exit Sub
         If EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag = EtichetteMobili(m_PulsanteControlloMobileSelezionato).Text Then
             EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
-            EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text &= " - " & EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag
+            If m_UtilizzaFrasi = False Then
+                EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text &= " - " & EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag
+            Else
+                EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text = EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text.Replace("_____", EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag)
+            End If
             RaiseEvent Risposta(True)
             EtichetteFerme(m_PulsanteControlloFermoSelezionato).BackColor = m_ColoreSfondoTesto
             EtichetteFerme(m_PulsanteControlloFermoSelezionato).ForeColor = m_ColoreTesto

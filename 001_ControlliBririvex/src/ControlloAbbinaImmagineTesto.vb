@@ -304,8 +304,11 @@ Public Class ControlloAbbinaImmagineTesto
             EtichetteFerme(Indice).Tag = ValoreTesto(Indice)
             EtichetteMobili(EtichettaDaMescolare).Text = ValoreTesto(Indice)
             Try
-                ' If the file is missing or unreadable, the exception is swallowed and the picture
-                ' keeps whatever image it already had.
+                ' The previous exercise's image is released first, so if the file is missing or
+                ' unreadable the exception is swallowed and the picture stays empty.
+                Dim Precedente As Image = ImmaginiFerme(Indice).Image
+                ImmaginiFerme(Indice).Image = Nothing
+                If Precedente IsNot Nothing Then Precedente.Dispose()
                 ImmaginiFerme(Indice).Image = Image.FromFile(StringheImmagine(Indice))
             Catch ex As Exception
 
@@ -406,13 +409,15 @@ Public Class ControlloAbbinaImmagineTesto
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreSfondoTesto
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).ForeColor = m_ColoreTesto
 
+        Dim Passi As Integer = 0
         Do
             m_PulsanteControlloMobileSelezionato = m_PulsanteControlloMobileSelezionato + 1
-            ' The index wraps to 0 at the visible count, and hidden labels are skipped. At least
-            ' one of the first NumeroEtichetteVisibili mobile labels must still be visible,
-            ' otherwise this loop never ends.
+            ' The index wraps to 0 at the visible count, and hidden labels are skipped. When none
+            ' of the first NumeroEtichetteVisibili mobile labels is visible any more, the loop
+            ' stops after one round.
             If m_PulsanteControlloMobileSelezionato = m_NumeroEtichetteVisibili Then m_PulsanteControlloMobileSelezionato = 0
-        Loop While EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
+            Passi = Passi + 1
+        Loop While EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False And Passi < m_NumeroEtichetteVisibili
 
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreScansione
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).ForeColor = m_ColoreTestoScansione
@@ -421,12 +426,14 @@ Public Class ControlloAbbinaImmagineTesto
     Public Sub CasellaSu()
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreSfondoTesto
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).ForeColor = m_ColoreTesto
+        Dim Passi As Integer = 0
         Do
             m_PulsanteControlloMobileSelezionato = m_PulsanteControlloMobileSelezionato - 1
             ' This is the backward twin of CasellaGiu. It wraps from 0 to the last visible index
-            ' and carries the same need for at least one visible label.
+            ' and likewise stops after one round when no label is visible.
             If m_PulsanteControlloMobileSelezionato < 0 Then m_PulsanteControlloMobileSelezionato = m_NumeroEtichetteVisibili - 1
-        Loop While EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
+            Passi = Passi + 1
+        Loop While EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False And Passi < m_NumeroEtichetteVisibili
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreScansione
         EtichetteMobili(m_PulsanteControlloMobileSelezionato).ForeColor = m_ColoreTestoScansione
     End Sub
@@ -497,7 +504,9 @@ Public Class ControlloAbbinaImmagineTesto
 
     Public Sub ConfermaAbbinamento()
         ' Keyboard and switch confirmation compares the currently highlighted fixed slot and
-        ' mobile label.
+        ' mobile label. Past the last visible slot every word is placed, and there is nothing left
+        ' to compare.
+        If m_PulsanteControlloFermoSelezionato >= m_NumeroEtichetteVisibili Then Exit Sub
         If EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag = EtichetteMobili(m_PulsanteControlloMobileSelezionato).Text Then
             EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
             EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text = EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag
