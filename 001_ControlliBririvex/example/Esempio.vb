@@ -64,7 +64,7 @@ Module Esempio
     Sub Risposta(ByVal Nome As String, ByVal Esattezza As Boolean)
         Console.WriteLine(Nome & " Risposta " & Esattezza)
         If Esattezza Then Giuste += 1
-        ' A scan over a finished exercise would find no visible word and never end.
+        ' A finished exercise needs no more scanning.
         If Giuste = 3 Then Immagini.DisattivaScansioneAutomatica()
         ' A drop answers inside DoDragDrop, whose loop may swallow the quit of a window closed there:
         ' the window closes from a timer, once the drop has returned.
