@@ -111,6 +111,7 @@ Public Class FormAvvio
                     Case 1
                         FormBiblioteca.Show()
                         Me.Close()
+                        Exit Sub
                     Case 2
                         If My.Settings.LibroInUso = "Nuovo" Then
                             FormBiblioteca.Show()
@@ -118,12 +119,13 @@ Public Class FormAvvio
                             FormLibro.Show()
                         End If
                         Me.Close()
+                        Exit Sub
                     Case 3
                         End
                         Me.Close()
                 End Select
                 ' The timer is turned back on after the KeyDown pause, so scanning resumes from
-                ' the chosen item.
+                ' the chosen item. A choice that closed the form has returned above.
                 TimerScansioneAutomatica.Enabled = True
             End If
         End If

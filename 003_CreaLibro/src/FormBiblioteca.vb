@@ -362,11 +362,11 @@ Public Class FormBiblioteca
             'il libro non esiste vuoil dire che non l'ho ancora realizzato
             MsgBox("Libro non presente in biblioteca", MsgBoxStyle.Critical, "Azione annullata")
             ' Fallback: starting from row 0, takes the first listed book whose .mdb file exists.
-            ' This assumes at least one listed book has its file present, because the index keeps
-            ' growing until a file is found.
+            ' When no listed book has its file (or the list is empty), no book is loaded and the
+            ' start screen opens instead.
             CorrenteLibro = 0
             'quindi riprendo l'indirizzo del database
-            LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro.ToString.Trim)("nomeMDB_Cartella")
+            If Elenco_libriBindingSource.Count > 0 Then LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro.ToString.Trim)("nomeMDB_Cartella")
             'e lo scrivo in impostazioni
 
             My.Settings.LibroInUso = LibroDaCreare
@@ -374,6 +374,11 @@ Public Class FormBiblioteca
 
             While System.IO.File.Exists(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & My.Settings.LibroInUso & ".mdb") = False
                 CorrenteLibro = CorrenteLibro + 1
+                If CorrenteLibro >= Elenco_libriBindingSource.Count Then
+                    My.Forms.FormAvvio.Show()
+                    Me.Close()
+                    Exit Sub
+                End If
                 ' The index is passed as a trimmed string and converted back to a row number by
                 ' the indexer.
                 LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro.ToString.Trim)("nomeMDB_Cartella")

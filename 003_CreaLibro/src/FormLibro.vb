@@ -138,7 +138,8 @@ Public Class FormLibro
         End If
 
         ' Automatic scanning: Space runs the highlighted action and restarts the timer paused in
-        ' KeyDown. With nothing selected yet (0) it only restarts the timer.
+        ' KeyDown, unless the action closed the book. With nothing selected yet (0) it only
+        ' restarts the timer.
         If My.Settings.ModalitaInput = 2 Then
             If e.KeyCode = Keys.Space Then
                 Select Case QualeSelezionatoScansione
@@ -153,9 +154,11 @@ Public Class FormLibro
                     Case 5
                         FormAvvio.Show()
                         Me.Close()
+                        Exit Sub
                     Case 6
                         FormBiblioteca.Show()
                         Me.Close()
+                        Exit Sub
                     Case 7
                         TimerScansioneAutomatica.Stop()
                         TimerAvviaVideo.Start()
@@ -493,6 +496,8 @@ Public Class FormLibro
             ' VoceChantTTS_HasEvent. A 432-pixel box with a 20-pixel font and Interlinea 4 gives
             ' 18.
             QuanteRighePerScroll = AltezzaTesto / AltezzaRiga
+            ' Each new text starts at the top, so the scroll count starts again too.
+            LineaPosizioneCaret = 0
         End If
         VoceChantTTS.StartPlayback(StringaDaLeggere)
         StoLeggendo = True
@@ -658,8 +663,12 @@ Public Class FormLibro
                 With LibriBindingSource(Contatore)
                     If !numero_pagina = Pagina1 Then
                         If String.IsNullOrEmpty(LibriBindingSource(Contatore)("video") & "") Then
-                            PaginaDaLeggere = 2
-                            RiproduciVideo()
+                            ' A row without a video turns to the other page only when no row of
+                            ' this page has one (the same below for the right page).
+                            If LibroInUsoDataSet.libri.Select("numero_pagina = " & Pagina1 & " AND video <> ''").Length = 0 Then
+                                PaginaDaLeggere = 2
+                                RiproduciVideo()
+                            End If
                         Else
                             NomeFileVideo = NomeCartellaDataBaseLibriUtente
                             NomeFileVideo = NomeFileVideo & My.Settings.LibroInUso & "_video\"
@@ -679,8 +688,10 @@ Public Class FormLibro
                     With LibriBindingSource(Contatore)
                         If !numero_pagina = Pagina2 Then
                             If String.IsNullOrEmpty(LibriBindingSource(Contatore)("video") & "") Then
-                                PaginaDaLeggere = 1
-                                RiproduciVideo()
+                                If LibroInUsoDataSet.libri.Select("numero_pagina = " & Pagina2 & " AND video <> ''").Length = 0 Then
+                                    PaginaDaLeggere = 1
+                                    RiproduciVideo()
+                                End If
                             Else
                                 NomeFileVideo = NomeCartellaDataBaseLibriUtente
                                 NomeFileVideo = NomeFileVideo & My.Settings.LibroInUso & "_video\"
@@ -798,12 +809,13 @@ Public Class FormLibro
                             Case 2
                                 If My.Settings.MantieniEvidenziatoDuranteLettura = False Then
                                     FormLettura.RichTextBoxLettura.SelectAll()
-                                    Dim Carattere As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
+                                    ' Static: both fonts are made once for this form, not for every word.
+                                    Static Carattere As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
                                     FormLettura.RichTextBoxLettura.SelectionFont = Carattere
                                 End If
                                 FormLettura.RichTextBoxLettura.SelectionStart = Indice1
                                 FormLettura.RichTextBoxLettura.SelectionLength = LunghezzaTesto
-                                Dim Carattere2 As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Underline)
+                                Static Carattere2 As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Underline)
                                 FormLettura.RichTextBoxLettura.SelectionFont = Carattere2
                         End Select
                     End If

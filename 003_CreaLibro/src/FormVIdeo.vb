@@ -195,8 +195,8 @@ Public Class FormVideo
             Me.WindowState = FormWindowState.Maximized
         Else
             Me.WindowState = FormWindowState.Normal
-            Me.TimerPosizione.Start()
         End If
+        Me.TimerPosizione.Start()
     End Sub
 
     'Chiude clip Video
@@ -351,7 +351,7 @@ Public Class FormVideo
     Private Sub AzioneAudio()
         My.Settings.VideoMuto = Not (My.Settings.VideoMuto)
         If My.Settings.VideoMuto = False Then
-            ' Unmuting sets full volume, not the slider level, until the slider moves again.
+            ' Unmuting restores the slider level.
             Call AudioNonMuto()
         Else
             Call AudioMuto()
@@ -372,7 +372,7 @@ Public Class FormVideo
 
     Private Sub AudioNonMuto()
         Dim hr As Integer = 0
-        hr = Me.basicAudio.put_Volume(VolumeFull)
+        hr = Me.basicAudio.put_Volume(My.Settings.VolumeAudioVideo)
         DsError.ThrowExceptionForHR(hr)
         Me.ButtonAudio.BackgroundImage = Me.ImageList1.Images(2)
     End Sub

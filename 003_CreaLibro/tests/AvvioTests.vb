@@ -37,12 +37,15 @@ Public Class AvvioTests
     End Sub
 
     <Fact>
-    Public Sub ConIlMouseLaSalaDiLetturaApreLaBibliotecaSenzaLibroInUso()
+    Public Sub ConIlMouseLaSalaDiLetturaApreLaBibliotecaSenzaLibroInUsoEVuotaSiTornaIndietro()
         SulloSchermo(Sub()
                          Dim A As FormAvvio = Avvia()
                          Clic(A.ButtonVaLibro)
                          Assert.True(Attendi(Function() Aperta(Of FormBiblioteca)() IsNot Nothing))
                          Assert.True(A.IsDisposed)
+                         Rispondi(Premi(DialogResult.OK))
+                         Clic(Aperta(Of FormBiblioteca)().PictureBoxEsci) ' the list is empty: no book to load
+                         Assert.True(Attendi(Function() Aperta(Of FormAvvio)() IsNot Nothing AndAlso Aperta(Of FormBiblioteca)() Is Nothing))
                      End Sub)
     End Sub
 

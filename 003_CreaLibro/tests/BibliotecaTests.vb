@@ -164,7 +164,7 @@ Public Class BibliotecaTests
     End Sub
 
     <Fact>
-    Public Sub UnLibroSenzaDatabaseLoDiceEApreIlPrimoDellElencoCheEsiste()
+    Public Sub UnLibroSenzaDatabaseLoDiceEApreIlPrimoDellElencoCheEsisteOTornaAllAvvio()
         SulloSchermo(Sub()
                          Dim f = Apri("Uno", "Due", "Tre")
                          File.Delete(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "libro1.mdb")
@@ -178,6 +178,12 @@ Public Class BibliotecaTests
                          Clic(f.PictureBoxVaiLibro)
                          LibroAperto("libro3", 4)
                          Assert.Contains("Azione annullata", Messaggio)
+                         Tasto(Aperta(Of FormLibro)(), "b")
+                         Assert.True(Attendi(Function() Aperta(Of FormBiblioteca)() IsNot Nothing))
+                         File.Delete(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "libro3.mdb")
+                         Rispondi(Premi(DialogResult.OK))
+                         Clic(Aperta(Of FormBiblioteca)().PictureBoxVaiLibro) ' no listed book is left: back to the start
+                         Assert.True(Attendi(Function() Aperta(Of FormAvvio)() IsNot Nothing AndAlso Aperta(Of FormBiblioteca)() Is Nothing))
                      End Sub)
     End Sub
 End Class

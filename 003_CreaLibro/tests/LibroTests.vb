@@ -142,6 +142,12 @@ Public Class LibroTests
             Vero(Function() Evidenziata(0, Riga25, 6), "riga25", 8000)
             Assert.True(Testo.GetPositionFromCharIndex(0).Y < 0, "the box has scrolled")
             Assert.InRange(Testo.GetPositionFromCharIndex(Riga25).Y, 0, Testo.ClientSize.Height)
+            Dim Scorse As Object = Campo(Libro, "LineaPosizioneCaret")
+            Vero(Function() Not Lettura().Visible)
+            Tasto(Keys.L) ' page 2's sound
+            Tasto(Keys.L) ' page 3 again, scrolled as the first time
+            Vero(Function() Evidenziata(0, Riga25, 6), "riga25 again", 8000)
+            Assert.Equal(Scorse, Campo(Libro, "LineaPosizioneCaret"))
         End Sub)
     End Sub
 
@@ -233,6 +239,7 @@ Public Class LibroTests
     Public Sub IlVideoRicordaIlPostoEFinisceDaSolo()
         SulloSchermo(Sub()
             Dim Libro As FormLibro = ApriLibro(3)
+            Libro.LibroInUsoDataSet.libri.AddlibriRow(4, "Titoli", Nothing, Nothing, Nothing) ' page 4 also has a row without a video
             Tasto(Keys.A)
             Tasto(Keys.A)
             Vero(Function() Libro.ButtonVideo.Visible)
@@ -246,6 +253,10 @@ Public Class LibroTests
             Assert.Equal(Posto, Video().Bounds)
             Tasto(Keys.C)
             Vero(Function() Video() Is Nothing)
+            Impostazioni.FormVideoMassimizzato = True
+            Tasto(Keys.V)
+            Vero(Function() Video() IsNot Nothing)
+            Vero(Function() Video() Is Nothing, "a maximised clip ends", 10000)
         End Sub)
     End Sub
 
