@@ -879,8 +879,8 @@ Public Class FormLibro
         Suono.Stop()
         PaginaVecchia = Pagina1
         TimerControllaVideo.Stop()
-        ' The video button follows Pagina1 if it has a video, otherwise Pagina2. When neither page
-        ' has a row it keeps its previous state.
+        ' The video button follows Pagina1 if it has a video, otherwise Pagina2, and it hides when
+        ' Pagina2 has no row.
         For Contatore = 0 To LibriBindingSource.Count - 1 Step 1
             'cerco se la pagina ha il video...
             With LibriBindingSource(Contatore)
@@ -892,6 +892,7 @@ Public Class FormLibro
                 End If
             End With
         Next
+        ButtonVideo.Visible = False
         Try
             For Contatore = 0 To LibriBindingSource.Count - 1 Step 1
                 'cerco se la pagina ha il video...

@@ -257,6 +257,14 @@ Public Class LibroTests
             Tasto(Keys.V)
             Vero(Function() Video() IsNot Nothing)
             Vero(Function() Video() Is Nothing, "a maximised clip ends", 10000)
+            Libro.LibroInUsoDataSet.libri(2).video = "film.avi" ' now page 3 has the video and page 4 none
+            For Each Riga As DataRow In Libro.LibroInUsoDataSet.libri.Select("numero_pagina = 4")
+                Riga("video") = ""
+            Next
+            Tasto(Keys.I)
+            Vero(Function() Libro.LabelNumeroPagina.Text = "pagg. 2 - 3" AndAlso Libro.ButtonVideo.Visible)
+            Tasto(Keys.A)
+            Vero(Function() Not Libro.ButtonVideo.Visible, "no video on the last spread")
         End Sub)
     End Sub
 
