@@ -9,7 +9,7 @@ Public Class AbbinamentoTests
 
     ''' <summary>A shown form at 0,0 holding the control, started in mode Modo (the vertical one with sentences if Frasi).</summary>
     Private Function Ospita(ByVal Verticale As Boolean, ByVal Modo As Integer, Optional ByVal Frasi As Boolean = False) As Form
-        Dim F As New Form With {.StartPosition = FormStartPosition.Manual, .Location = Point.Empty, .ClientSize = New Size(820, 560)}
+        Dim F As New Form With {.StartPosition = FormStartPosition.Manual, .Location = Point.Empty, .ClientSize = New Size(940, 580)}
         Dim C As Object
         If Verticale Then
             Dim V As New ControlliBririvex.AbbinaLabelVerticale

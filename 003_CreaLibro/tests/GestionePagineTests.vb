@@ -26,6 +26,10 @@ Public Class GestionePagineTests
         Call New LibroInUsoDataSetTableAdapters.libriTableAdapter().Update(Pagine.libri)
         Dim Editor As FormGestionePagineLibro = CreaLibro.My.MyProject.Forms.FormGestionePagineLibro
         Editor.LibroDaModificare = "prova"
+        ' Mono without a window manager leaves the maximised form where its cascade puts it: at the
+        ' top left it stays whole on the screen, whose pixels the text capture reads.
+        Editor.StartPosition = FormStartPosition.Manual
+        Editor.Location = Point.Empty
         Editor.Show()
         Pompa()
         Return Editor
