@@ -264,11 +264,7 @@ Public Class AbbinaLabelVerticale
         If (sender.tag = "") Then Exit Sub
 
         If Sorgente.Text = sender.Tag Then
-            If m_UtilizzaFrasi = False Then
-                sender.Text = sender.Text & " - " & e.Data.GetData(DataFormats.Text).ToString
-            Else
-                sender.Text = sender.Text.replace("_____", e.Data.GetData(DataFormats.Text).ToString)
-            End If
+            ScriviRisposta(sender, e.Data.GetData(DataFormats.Text).ToString)
             '------ Per evitare che valga due volte il testo
             sender.Tag = ""
 
@@ -287,6 +283,17 @@ Public Class AbbinaLabelVerticale
             RaiseEvent Risposta(True)
         Else
             RaiseEvent Risposta(False)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes a matched answer on its fixed label: after a dash, or in place of the sentence's blank.
+    ''' </summary>
+    Private Sub ScriviRisposta(ByVal Ferma As Label, ByVal Parola As String)
+        If m_UtilizzaFrasi = False Then
+            Ferma.Text = Ferma.Text & " - " & Parola
+        Else
+            Ferma.Text = Ferma.Text.Replace("_____", Parola)
         End If
     End Sub
 
@@ -358,11 +365,7 @@ Public Class AbbinaLabelVerticale
 
             If sender.Text = EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag Then
 
-                If m_UtilizzaFrasi = False Then
-                    EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text &= " - " & sender.Text
-                Else
-                    EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text = EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text.Replace("_____", sender.Text)
-                End If
+                ScriviRisposta(EtichetteFerme(m_PulsanteControlloFermoSelezionato), sender.Text)
                 sender.Visible = False
 
                 EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag = ""
@@ -444,11 +447,7 @@ Public Class AbbinaLabelVerticale
         If m_SelezionataMobile Then
             If sender.tag = EtichetteMobili(m_PulsanteControlloMobileSelezionato).Text Then
                 EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
-                If m_UtilizzaFrasi = False Then
-                    sender.Text = sender.Text & " - " & sender.tag
-                Else
-                    sender.Text = sender.Text.replace("_____", sender.tag)
-                End If
+                ScriviRisposta(sender, sender.tag)
                 sender.Tag = ""
                 RaiseEvent Risposta(True)
                 EtichetteMobili(m_PulsanteControlloMobileSelezionato).BackColor = m_ColoreSfondoTesto
@@ -478,11 +477,7 @@ Public Class AbbinaLabelVerticale
         If m_PulsanteControlloFermoSelezionato >= m_NumeroEtichetteVisibili Then Exit Sub
         If EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag = EtichetteMobili(m_PulsanteControlloMobileSelezionato).Text Then
             EtichetteMobili(m_PulsanteControlloMobileSelezionato).Visible = False
-            If m_UtilizzaFrasi = False Then
-                EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text &= " - " & EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag
-            Else
-                EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text = EtichetteFerme(m_PulsanteControlloFermoSelezionato).Text.Replace("_____", EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag)
-            End If
+            ScriviRisposta(EtichetteFerme(m_PulsanteControlloFermoSelezionato), EtichetteFerme(m_PulsanteControlloFermoSelezionato).Tag)
             RaiseEvent Risposta(True)
             EtichetteFerme(m_PulsanteControlloFermoSelezionato).BackColor = m_ColoreSfondoTesto
             EtichetteFerme(m_PulsanteControlloFermoSelezionato).ForeColor = m_ColoreTesto
