@@ -147,7 +147,7 @@ Public Class ControlloAbbinaImmagineTesto
         End Set
     End Property
 
-    Private Sub AbbinaLabelVerticale_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ControlloAbbinaImmagineTesto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CaricaEtichette()
     End Sub
 
