@@ -226,7 +226,7 @@ Public Class AbbinaLabelVerticale
             .gBoxShadow = True
             .gTextShadow = True
             ' necessaria per ripulridare bene le scritte
-            .gTextFade = 0
+            .gTextFade = gCursor.eTextFade.None
             .gFont = LabelMobile0.Font
 
             .MakeCursor(True)
