@@ -1,4 +1,5 @@
 Imports System.IO
+Imports IMAGEKIT7Lib
 
 Partial Public Class FormGestionePagineLibro
     Inherits System.Windows.Forms.Form
@@ -30,7 +31,7 @@ Partial Public Class FormGestionePagineLibro
         SalvaPaginaInLavoro()
 
         'Manda in memoria la pagina in lavoro
-        AxImageKitPaginaLibro.Edit.Action = 2
+        AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
 
         'la mappa bit si utilizza per recuperare la dimensione originale del file
         'se richiesto, l'immagine viene ridimensionata per stare nella pagina
@@ -135,7 +136,7 @@ Partial Public Class FormGestionePagineLibro
         AxImageKitPaginaLibro.File.FileName = NomeImmagineInLavoro
 
         'salvo il file temporaneo
-        Dim SalvataggioImmagineTemporanea As Boolean = AxImageKitPaginaLibro.File.SaveFile(12, 0)
+        Dim SalvataggioImmagineTemporanea As Boolean = AxImageKitPaginaLibro.File.SaveFile(SaveFileConstants.FILE_SAVE_PNG, 0)
 
     End Sub
     ''' <summary>
@@ -152,10 +153,10 @@ Partial Public Class FormGestionePagineLibro
         Try
             ' The fallback to the second format runs only when the first call throws. If the first
             ' call returns False, control goes straight to the error message.
-            FileSalvato = AxImageKitPaginaLibro.File.SaveFileMem(2, 0)
+            FileSalvato = AxImageKitPaginaLibro.File.SaveFileMem(SaveFileConstants.FILE_SAVE_JPEG, 0)
         Catch ex As Exception
             'provo a salvare il file temporaneo (nel caso di formato non supportato)
-            FileSalvato = AxImageKitPaginaLibro.File.SaveFileMem(12, 0)
+            FileSalvato = AxImageKitPaginaLibro.File.SaveFileMem(SaveFileConstants.FILE_SAVE_PNG, 0)
         End Try
 
         ' On failure nothing changes: the tabs, the table row and the database are left untouched.
@@ -224,7 +225,7 @@ Partial Public Class FormGestionePagineLibro
 
         'carica l'immagine da incollare in memoria
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
-        AxImageKitPaginaLibro.File.LoadFile(0)
+        AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
 
         ' Only images whose ImageKind is 1 are layered. Any other kind frees the image just loaded,
         ' puts the copied page back with the page tab and stops the paste.
@@ -234,7 +235,7 @@ Partial Public Class FormGestionePagineLibro
             AxImageKitPaginaLibro.FreeMemory(AxImageKitPaginaLibro.ImageHandle)
             AxImageKitPaginaLibro.ImageHandle = HandlePerIncollare
             HandlePerIncollare = 0
-            AxImageKitPaginaLibro.Display(2)
+            AxImageKitPaginaLibro.Display(DispModeConstants.DISP_DISPLAY)
             TabControl1.TabPages.Add(TabPagePaginaLibro)
             TabControl1.SelectedTab = TabPagePaginaLibro
             If TabControl1.TabPages.Contains(TabPageTemp) Then TabControl1.TabPages.Remove(TabPageTemp)
@@ -257,7 +258,7 @@ Partial Public Class FormGestionePagineLibro
         End If
 
         'Visualizza la pagina in lavoro
-        AxImageKitPaginaLibro.Display(2)
+        AxImageKitPaginaLibro.Display(DispModeConstants.DISP_DISPLAY)
 
         'richiama la gestione pagine del libro
         TabControl1.TabPages.Add(TabPagePaginaLibro)
@@ -299,11 +300,11 @@ Partial Public Class FormGestionePagineLibro
             End If
 
             AxImageKitPaginaLibro.File.FileName = mioStr
-            AxImageKitPaginaLibro.File.LoadFile(0)
+            AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
             HandlePerIncollare = AxImageKitPaginaLibro.CopyImage(AxImageKitPaginaLibro.ImageHandle)
 
             'Visualizza la pagina di base
-            AxImageKitPaginaLibro.Display(2)
+            AxImageKitPaginaLibro.Display(DispModeConstants.DISP_DISPLAY)
 
         Catch ex As Exception
         End Try
@@ -341,7 +342,7 @@ Partial Public Class FormGestionePagineLibro
         AxImageKitPaginaLibro.Edit.Modify()
 
         'Manda in memoria la pagina in lavoro
-        AxImageKitPaginaLibro.Edit.Action = 2
+        AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
 
         'ridimensiona per la pagina intera
         MappaBitsMemoria = New Bitmap(Frm.FileName)
@@ -383,7 +384,7 @@ Partial Public Class FormGestionePagineLibro
 
         'carica l'immagine ridimensionata in memoria
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
-        AxImageKitPaginaLibro.File.LoadFile(0)
+        AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
 
         'scrivi pagina intera su sfondo già inserito, senza trasparenza perchè è uno sfondo
         Dim LayerImageVar As Boolean
@@ -687,7 +688,7 @@ Partial Public Class FormGestionePagineLibro
 
         'carica l'immagine del testo in memoria
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
-        AxImageKitPaginaLibro.File.LoadFile(0)
+        AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
 
         Dim LayerImageVar As Boolean
         LayerImageVar = AxImageKitPaginaLibro.Effect.LayerImage(HandlePerIncollare, AxImageKitPaginaLibro.ImageHandle, HScrollBarTrasparenzaImmagine.Value, Trasparente, 255, 255, 255, 255, 255, 255, 0, 0, True)
@@ -712,7 +713,7 @@ Partial Public Class FormGestionePagineLibro
         SalvaPaginaInLavoro()
 
         'Manda in memoria la pagina in lavoro
-        AxImageKitPaginaLibro.Edit.Action = 2
+        AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
 
         NomeImmagineDaIncollare = NomeFileTmp
         RadioButton1.Checked = Not Trasparente : RadioButton2.Checked = Trasparente ' the click pastes with these

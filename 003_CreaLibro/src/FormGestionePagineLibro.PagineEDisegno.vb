@@ -205,7 +205,7 @@ Partial Public Class FormGestionePagineLibro
             ' work while the floating toolbar stays out of view.
             .ToolBarLeft = -1000
             .ToolBarTop = -1000
-            .ShowToolBar(1)
+            .ShowToolBar(EditToolBarModeConstants.EditToolBarModeSimpleNoUseEdittext)
 
             .PenSize = 3
             .EraserSize = 3
@@ -456,11 +456,11 @@ Partial Public Class FormGestionePagineLibro
     End Sub
 
     Private Sub ButtonSelezioneRettangolare_Click(sender As Object, e As System.EventArgs) Handles ButtonSelezioneLazo.Click
-        AxImageKitPaginaLibro.Edit.Action = CType(2, SelEditFuncConstants)
+        AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
-        AxImageKitPaginaLibro.Edit.Action = CType(3, SelEditFuncConstants)
+        AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectLasso
     End Sub
 
     Private Sub ButtonCatturaColore_Click(sender As System.Object, e As System.EventArgs) Handles ButtonCatturaColore.Click
