@@ -102,8 +102,7 @@ Partial Public Class FormGestionePagineLibro
             ' The current page's field was cleared just above, so Find only matches other pages. A
             ' negative result means no page still uses this name, and only then is the shared file
             ' deleted.
-            Dim Esiste As Integer = LibriBindingSource.Find("video", NomeFileReferenziato)
-            If Esiste < 0 Then
+            If LibriBindingSource.Find("video", NomeFileReferenziato) < 0 Then
                 'Cancello fisicamente il file video
                 System.IO.File.Delete(NomeFileCompleto)
             End If
@@ -212,8 +211,7 @@ Partial Public Class FormGestionePagineLibro
 
             ' Same rule as for video. The audio file is deleted only when no other page's "suono"
             ' still holds this name.
-            Dim Esiste As Integer = LibriBindingSource.Find("suono", NomeFileReferenziato)
-            If Esiste < 0 Then
+            If LibriBindingSource.Find("suono", NomeFileReferenziato) < 0 Then
                 'Cancello fisicamente il file audio
                 System.IO.File.Delete(NomeFileCompleto)
             End If

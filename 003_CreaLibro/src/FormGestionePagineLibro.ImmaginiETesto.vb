@@ -240,8 +240,7 @@ Partial Public Class FormGestionePagineLibro
             TabControl1.SelectedTab = TabPagePaginaLibro
             If TabControl1.TabPages.Contains(TabPageTemp) Then TabControl1.TabPages.Remove(TabPageTemp)
 
-            Dim MsgErrManipolazione As String = "Immagine non supportata per questa operazione"
-            MsgBox(MsgErrManipolazione, vbCritical + vbOKOnly, "Azione annullata")
+            MsgBox("Immagine non supportata per questa operazione", vbCritical + vbOKOnly, "Azione annullata")
             Exit Sub
         End If
 
@@ -249,7 +248,7 @@ Partial Public Class FormGestionePagineLibro
         Dim LayerImageVar As Boolean
         ' The picture just loaded is layered onto the copied page at the click position. The
         ' opacity comes from the scroll bar.
-        LayerImageVar = AxImageKitPaginaLibro.Effect.LayerImage(HandlePerIncollare, AxImageKitPaginaLibro.ImageHandle, HScrollBarTrasparenzaImmagine.Value, TrasparenzaAbilitata, ColoreDaEliminare, ColoreVerde, ColoreRosso, 255, 255, 255, CInt(MioX), CInt(MioY), True)
+        LayerImageVar = AxImageKitPaginaLibro.Effect.LayerImage(HandlePerIncollare, AxImageKitPaginaLibro.ImageHandle, HScrollBarTrasparenzaImmagine.Value, TrasparenzaAbilitata, ColoreDaEliminare, ColoreVerde, ColoreRosso, 255, 255, 255, MioX, MioY, True)
 
         'gestione memoria
         If HandlePerIncollare <> 0 Then
@@ -594,7 +593,6 @@ Partial Public Class FormGestionePagineLibro
             Exit Sub
         End If
         'importa il testo in formato RTF se possibile
-        Dim NomeFile As String = ImportaTesto.FileName
         Try
             If My.Computer.FileSystem.FileExists(ImportaTesto.FileName) Then
                 ' DirectoryInfo is used here only for the extension of the file path. The

@@ -40,9 +40,7 @@ Partial Public Class FormGestionePagineLibro
 		ii.yHotspot = yHotSpot
 		' fIcon = False makes the icon info describe a cursor, so the hotspot fields take effect.
 		ii.fIcon = False
-		Dim ptr As IntPtr = Icona(ii)
-
-		Return New Cursor(ptr)
+		Return New Cursor(Icona(ii))
 	End Function
 
 
