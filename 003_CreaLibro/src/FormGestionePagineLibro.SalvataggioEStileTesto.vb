@@ -53,13 +53,13 @@ Partial Public Class FormGestionePagineLibro
 
 		' Se esiste una copertina come prima pagina del libro ==> la uso come
 		' icona copertina nella tabella Elenco_Libri
-		Dim NumPag As Integer
-		NumPag = LibriBindingSource.Find("numero_pagina", 1)
+		Dim RigaPrimaPagina As Integer
+		RigaPrimaPagina = LibriBindingSource.Find("numero_pagina", 1)
 
-		If NumPag >= 0 Then
+		If RigaPrimaPagina >= 0 Then
 
 			' Se esiste una copertina allora =>
-			Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ImmagineCopertina") = LibriBindingSource(NumPag)("immagine")
+			Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ImmagineCopertina") = LibriBindingSource(RigaPrimaPagina)("immagine")
 			' EndEdit must come before Update, or the new cover stays pending and is not written.
 			Elenco_libriBindingSource.EndEdit()
 			If Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("biblioteca") = True Then
@@ -105,11 +105,11 @@ Partial Public Class FormGestionePagineLibro
 		
 		' Se esiste una copertina allora =>
 		Try
-			Dim NumPag As Integer
-			NumPag = LibriBindingSource.Find("numero_pagina", 1)
+			Dim RigaPrimaPagina As Integer
+			RigaPrimaPagina = LibriBindingSource.Find("numero_pagina", 1)
 			
-			If NumPag >= 0 Then
-				Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ImmagineCopertina") = LibriBindingSource(NumPag)("immagine")
+			If RigaPrimaPagina >= 0 Then
+				Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("ImmagineCopertina") = LibriBindingSource(RigaPrimaPagina)("immagine")
 				Elenco_libriBindingSource.EndEdit()
 				If Elenco_libriBindingSource(Elenco_libriBindingSource.Position)("biblioteca") = True Then
 					SalvaCopertina()
