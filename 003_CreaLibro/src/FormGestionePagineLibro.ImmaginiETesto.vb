@@ -10,17 +10,17 @@ Partial Public Class FormGestionePagineLibro
     ''' </summary>
     Private Sub ButtonInserisciImmagine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonInserisciImmagine.Click
         Dim MappaBitsMemoria As System.Drawing.Bitmap
-        Dim Immagine2 As System.Drawing.Bitmap
+        Dim ImmagineRidimensionata As System.Drawing.Bitmap
         Dim ImmVideo As System.Drawing.Graphics, PuntoTmp As Integer, NomeTmp As String
         Dim LarghezzaNuovaImmagine As Integer, AltezzaNuovaImmagine As Integer
         Dim Larghezza As Integer, Altezza As Integer
 
-        Dim Frm As New OpenFileDialog
-        Frm.Title = "Inserimento immagine"
-        Frm.Multiselect = False
-        Frm.Filter = "*.png;*.jpg;*.gif;*.bmp|*.png;*.jpg;*.gif;*.bmp"
+        Dim DialogoImmagine As New OpenFileDialog
+        DialogoImmagine.Title = "Inserimento immagine"
+        DialogoImmagine.Multiselect = False
+        DialogoImmagine.Filter = "*.png;*.jpg;*.gif;*.bmp|*.png;*.jpg;*.gif;*.bmp"
 
-        If Not Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If Not DialogoImmagine.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
         'Inserisce l'immagine nella pagina in lavoro
@@ -36,7 +36,7 @@ Partial Public Class FormGestionePagineLibro
         'la mappa bit si utilizza per recuperare la dimensione originale del file
         'se richiesto, l'immagine viene ridimensionata per stare nella pagina
         If CheckBoxTuttaPagina.Checked Then
-            MappaBitsMemoria = New Bitmap(Frm.FileName)
+            MappaBitsMemoria = New Bitmap(DialogoImmagine.FileName)
             Altezza = MappaBitsMemoria.Height
             Larghezza = MappaBitsMemoria.Width
             LarghezzaNuovaImmagine = 500
@@ -50,8 +50,8 @@ Partial Public Class FormGestionePagineLibro
                 ' 600x1200, 600*700/1200 gives 350, so the result always fits in 500x700.
                 LarghezzaNuovaImmagine = (Larghezza * AltezzaNuovaImmagine) / Altezza
             End If
-            Immagine2 = New Bitmap(LarghezzaNuovaImmagine, AltezzaNuovaImmagine)
-            ImmVideo = Graphics.FromImage(Immagine2)
+            ImmagineRidimensionata = New Bitmap(LarghezzaNuovaImmagine, AltezzaNuovaImmagine)
+            ImmVideo = Graphics.FromImage(ImmagineRidimensionata)
             ImmVideo.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             ImmVideo.DrawImage(MappaBitsMemoria, New Rectangle(0, 0, LarghezzaNuovaImmagine, AltezzaNuovaImmagine), New Rectangle(0, 0, MappaBitsMemoria.Width, MappaBitsMemoria.Height), GraphicsUnit.Pixel)
 
@@ -65,17 +65,17 @@ Partial Public Class FormGestionePagineLibro
                 NomeTmp = ModuloImpostazioni.NomeCartellaTemporanea & "CreaLibro_ridim_" & PuntoTmp.ToString.Trim & ".png"
             End While
 
-            Immagine2.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
+            ImmagineRidimensionata.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
             ' Disposing the bitmap loaded from the chosen file releases the lock GDI+ holds on
             ' that file while the bitmap is alive.
             ImmVideo.Dispose()
             MappaBitsMemoria.Dispose()
-            Immagine2.Dispose()
+            ImmagineRidimensionata.Dispose()
             My.Application.DoEvents()
 
             NomeImmagineDaIncollare = NomeTmp
         Else
-            NomeImmagineDaIncollare = Frm.FileName
+            NomeImmagineDaIncollare = DialogoImmagine.FileName
         End If
 
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
@@ -202,23 +202,23 @@ Partial Public Class FormGestionePagineLibro
         HandlePerIncollare = AxImageKitPaginaLibro.CopyImage(AxImageKitPaginaLibro.ImageHandle)
 
         Dim TrasparenzaAbilitata As Boolean
-        Dim ColoreDaEliminare, ColoreVerde, ColoreRosso As Short
+        Dim ColoreBlu, ColoreVerde, ColoreRosso As Short
         'imposta la trasparenza scelta
         If RadioButton1.Checked Then
             TrasparenzaAbilitata = False
-            ColoreDaEliminare = 255
+            ColoreBlu = 255
             ColoreVerde = 255
             ColoreRosso = 255
         End If
         If RadioButton2.Checked Then
             TrasparenzaAbilitata = True
-            ColoreDaEliminare = 255
+            ColoreBlu = 255
             ColoreVerde = 255
             ColoreRosso = 255
         End If
         If RadioButton3.Checked Then
             TrasparenzaAbilitata = True
-            ColoreDaEliminare = 0
+            ColoreBlu = 0
             ColoreVerde = 0
             ColoreRosso = 0
         End If
@@ -248,7 +248,7 @@ Partial Public Class FormGestionePagineLibro
         Dim LayerImageVar As Boolean
         ' The picture just loaded is layered onto the copied page at the click position. The
         ' opacity comes from the scroll bar.
-        LayerImageVar = AxImageKitPaginaLibro.Effect.LayerImage(HandlePerIncollare, AxImageKitPaginaLibro.ImageHandle, HScrollBarTrasparenzaImmagine.Value, TrasparenzaAbilitata, ColoreDaEliminare, ColoreVerde, ColoreRosso, 255, 255, 255, MioX, MioY, True)
+        LayerImageVar = AxImageKitPaginaLibro.Effect.LayerImage(HandlePerIncollare, AxImageKitPaginaLibro.ImageHandle, HScrollBarTrasparenzaImmagine.Value, TrasparenzaAbilitata, ColoreBlu, ColoreVerde, ColoreRosso, 255, 255, 255, MioX, MioY, True)
 
         'gestione memoria
         If HandlePerIncollare <> 0 Then
@@ -286,11 +286,11 @@ Partial Public Class FormGestionePagineLibro
         If ModuloImpostazioni.NumeroUndo < 0 Then
             Exit Sub
         End If
-        Dim mioStr As String = ModuloImpostazioni.NomeCartellaTemporanea & "crealibro_undo_" & ModuloImpostazioni.NumeroUndo.ToString.Trim & ".png"
+        Dim NomeFileUndo As String = ModuloImpostazioni.NomeCartellaTemporanea & "crealibro_undo_" & ModuloImpostazioni.NumeroUndo.ToString.Trim & ".png"
 
         'effettua il caricamento del file dell'immagine nella temporanea
         Try
-            AxImageKitPaginaLibro.File.FileName = mioStr
+            AxImageKitPaginaLibro.File.FileName = NomeFileUndo
 
             'libera la memoria per l'immagine
             If HandlePerIncollare <> 0 Then
@@ -298,7 +298,7 @@ Partial Public Class FormGestionePagineLibro
                 HandlePerIncollare = 0
             End If
 
-            AxImageKitPaginaLibro.File.FileName = mioStr
+            AxImageKitPaginaLibro.File.FileName = NomeFileUndo
             AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
             HandlePerIncollare = AxImageKitPaginaLibro.CopyImage(AxImageKitPaginaLibro.ImageHandle)
 
@@ -323,18 +323,18 @@ Partial Public Class FormGestionePagineLibro
 
         Dim ImmVideo As System.Drawing.Graphics
         Dim MappaBitsMemoria As System.Drawing.Bitmap
-        Dim Immagine2 As System.Drawing.Bitmap
+        Dim ImmagineRidimensionata As System.Drawing.Bitmap
         Dim PuntoTmp As Integer
         Dim NomeTmp As String
         Dim LarghezzaNuovaImmagine As Integer, AltezzaNuovaImmagine As Integer
         Dim Larghezza As Integer, Altezza As Integer
 
-        Dim Frm As New OpenFileDialog
-        Frm.Title = "Inserimento immagine"
-        Frm.Multiselect = False
-        Frm.Filter = "*.png;*.jpg;*.gif;*.bmp|*.png;*.jpg;*.gif;*.bmp"
+        Dim DialogoImmagine As New OpenFileDialog
+        DialogoImmagine.Title = "Inserimento immagine"
+        DialogoImmagine.Multiselect = False
+        DialogoImmagine.Filter = "*.png;*.jpg;*.gif;*.bmp|*.png;*.jpg;*.gif;*.bmp"
 
-        If Not Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If Not DialogoImmagine.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
         'Il primo comando lavora sulla pagina che è attivata (quella selezionata nel datagridview)
@@ -344,13 +344,13 @@ Partial Public Class FormGestionePagineLibro
         AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
 
         'ridimensiona per la pagina intera
-        MappaBitsMemoria = New Bitmap(Frm.FileName)
+        MappaBitsMemoria = New Bitmap(DialogoImmagine.FileName)
         Altezza = MappaBitsMemoria.Height
         Larghezza = MappaBitsMemoria.Width
         LarghezzaNuovaImmagine = 500
         AltezzaNuovaImmagine = 700
-        Immagine2 = New Bitmap(LarghezzaNuovaImmagine, AltezzaNuovaImmagine)
-        ImmVideo = Graphics.FromImage(Immagine2)
+        ImmagineRidimensionata = New Bitmap(LarghezzaNuovaImmagine, AltezzaNuovaImmagine)
+        ImmVideo = Graphics.FromImage(ImmagineRidimensionata)
         'evita sfocature
         ImmVideo.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
 
@@ -366,10 +366,10 @@ Partial Public Class FormGestionePagineLibro
             NomeTmp = ModuloImpostazioni.NomeCartellaTemporanea & "CreaLibro_ridim_" & PuntoTmp.ToString.Trim & ".png"
         End While
 
-        Immagine2.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
+        ImmagineRidimensionata.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
         ImmVideo.Dispose()
         MappaBitsMemoria.Dispose()
-        Immagine2.Dispose()
+        ImmagineRidimensionata.Dispose()
         My.Application.DoEvents()
 
         NomeImmagineDaIncollare = NomeTmp
