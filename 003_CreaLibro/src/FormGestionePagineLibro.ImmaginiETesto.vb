@@ -1,4 +1,5 @@
 Imports System.IO
+Imports IMAGEKIT7Lib
 
 Partial Public Class FormGestionePagineLibro
     Inherits System.Windows.Forms.Form
@@ -9,17 +10,17 @@ Partial Public Class FormGestionePagineLibro
     ''' </summary>
     Private Sub ButtonInserisciImmagine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonInserisciImmagine.Click
         Dim MappaBitsMemoria As System.Drawing.Bitmap
-        Dim Immagine2 As System.Drawing.Bitmap
+        Dim ImmagineRidimensionata As System.Drawing.Bitmap
         Dim ImmVideo As System.Drawing.Graphics, PuntoTmp As Integer, NomeTmp As String
         Dim LarghezzaNuovaImmagine As Integer, AltezzaNuovaImmagine As Integer
         Dim Larghezza As Integer, Altezza As Integer
 
-        Dim Frm As New OpenFileDialog
-        Frm.Title = "Inserimento immagine"
-        Frm.Multiselect = False
-        Frm.Filter = "*.png;*.jpg;*.gif;*.bmp|*.png;*.jpg;*.gif;*.bmp"
+        Dim DialogoImmagine As New OpenFileDialog
+        DialogoImmagine.Title = "Inserimento immagine"
+        DialogoImmagine.Multiselect = False
+        DialogoImmagine.Filter = "*.png;*.jpg;*.gif;*.bmp|*.png;*.jpg;*.gif;*.bmp"
 
-        If Not Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If Not DialogoImmagine.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
         'Inserisce l'immagine nella pagina in lavoro
@@ -30,12 +31,12 @@ Partial Public Class FormGestionePagineLibro
         SalvaPaginaInLavoro()
 
         'Manda in memoria la pagina in lavoro
-        AxImageKitPaginaLibro.Edit.Action = 2
+        AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
 
         'la mappa bit si utilizza per recuperare la dimensione originale del file
         'se richiesto, l'immagine viene ridimensionata per stare nella pagina
         If CheckBoxTuttaPagina.Checked Then
-            MappaBitsMemoria = New Bitmap(Frm.FileName)
+            MappaBitsMemoria = New Bitmap(DialogoImmagine.FileName)
             Altezza = MappaBitsMemoria.Height
             Larghezza = MappaBitsMemoria.Width
             LarghezzaNuovaImmagine = 500
@@ -49,8 +50,8 @@ Partial Public Class FormGestionePagineLibro
                 ' 600x1200, 600*700/1200 gives 350, so the result always fits in 500x700.
                 LarghezzaNuovaImmagine = (Larghezza * AltezzaNuovaImmagine) / Altezza
             End If
-            Immagine2 = New Bitmap(LarghezzaNuovaImmagine, AltezzaNuovaImmagine)
-            ImmVideo = Graphics.FromImage(Immagine2)
+            ImmagineRidimensionata = New Bitmap(LarghezzaNuovaImmagine, AltezzaNuovaImmagine)
+            ImmVideo = Graphics.FromImage(ImmagineRidimensionata)
             ImmVideo.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
             ImmVideo.DrawImage(MappaBitsMemoria, New Rectangle(0, 0, LarghezzaNuovaImmagine, AltezzaNuovaImmagine), New Rectangle(0, 0, MappaBitsMemoria.Width, MappaBitsMemoria.Height), GraphicsUnit.Pixel)
 
@@ -64,17 +65,17 @@ Partial Public Class FormGestionePagineLibro
                 NomeTmp = ModuloImpostazioni.NomeCartellaTemporanea & "CreaLibro_ridim_" & PuntoTmp.ToString.Trim & ".png"
             End While
 
-            Immagine2.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
+            ImmagineRidimensionata.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
             ' Disposing the bitmap loaded from the chosen file releases the lock GDI+ holds on
             ' that file while the bitmap is alive.
             ImmVideo.Dispose()
             MappaBitsMemoria.Dispose()
-            Immagine2.Dispose()
+            ImmagineRidimensionata.Dispose()
             My.Application.DoEvents()
 
             NomeImmagineDaIncollare = NomeTmp
         Else
-            NomeImmagineDaIncollare = Frm.FileName
+            NomeImmagineDaIncollare = DialogoImmagine.FileName
         End If
 
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
@@ -135,7 +136,7 @@ Partial Public Class FormGestionePagineLibro
         AxImageKitPaginaLibro.File.FileName = NomeImmagineInLavoro
 
         'salvo il file temporaneo
-        Dim SalvataggioImmagineTemporanea As Boolean = AxImageKitPaginaLibro.File.SaveFile(12, 0)
+        Dim SalvataggioImmagineTemporanea As Boolean = AxImageKitPaginaLibro.File.SaveFile(SaveFileConstants.FILE_SAVE_PNG, 0)
 
     End Sub
     ''' <summary>
@@ -152,10 +153,10 @@ Partial Public Class FormGestionePagineLibro
         Try
             ' The fallback to the second format runs only when the first call throws. If the first
             ' call returns False, control goes straight to the error message.
-            FileSalvato = AxImageKitPaginaLibro.File.SaveFileMem(2, 0)
+            FileSalvato = AxImageKitPaginaLibro.File.SaveFileMem(SaveFileConstants.FILE_SAVE_JPEG, 0)
         Catch ex As Exception
             'provo a salvare il file temporaneo (nel caso di formato non supportato)
-            FileSalvato = AxImageKitPaginaLibro.File.SaveFileMem(12, 0)
+            FileSalvato = AxImageKitPaginaLibro.File.SaveFileMem(SaveFileConstants.FILE_SAVE_PNG, 0)
         End Try
 
         ' On failure nothing changes: the tabs, the table row and the database are left untouched.
@@ -201,30 +202,30 @@ Partial Public Class FormGestionePagineLibro
         HandlePerIncollare = AxImageKitPaginaLibro.CopyImage(AxImageKitPaginaLibro.ImageHandle)
 
         Dim TrasparenzaAbilitata As Boolean
-        Dim ColoreDaEliminare, ColoreVerde, ColoreRosso As Short
+        Dim ColoreBlu, ColoreVerde, ColoreRosso As Short
         'imposta la trasparenza scelta
         If RadioButton1.Checked Then
             TrasparenzaAbilitata = False
-            ColoreDaEliminare = 255
+            ColoreBlu = 255
             ColoreVerde = 255
             ColoreRosso = 255
         End If
         If RadioButton2.Checked Then
             TrasparenzaAbilitata = True
-            ColoreDaEliminare = 255
+            ColoreBlu = 255
             ColoreVerde = 255
             ColoreRosso = 255
         End If
         If RadioButton3.Checked Then
             TrasparenzaAbilitata = True
-            ColoreDaEliminare = 0
+            ColoreBlu = 0
             ColoreVerde = 0
             ColoreRosso = 0
         End If
 
         'carica l'immagine da incollare in memoria
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
-        AxImageKitPaginaLibro.File.LoadFile(0)
+        AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
 
         ' Only images whose ImageKind is 1 are layered. Any other kind frees the image just loaded,
         ' puts the copied page back with the page tab and stops the paste.
@@ -234,13 +235,12 @@ Partial Public Class FormGestionePagineLibro
             AxImageKitPaginaLibro.FreeMemory(AxImageKitPaginaLibro.ImageHandle)
             AxImageKitPaginaLibro.ImageHandle = HandlePerIncollare
             HandlePerIncollare = 0
-            AxImageKitPaginaLibro.Display(2)
+            AxImageKitPaginaLibro.Display(DispModeConstants.DISP_DISPLAY)
             TabControl1.TabPages.Add(TabPagePaginaLibro)
             TabControl1.SelectedTab = TabPagePaginaLibro
             If TabControl1.TabPages.Contains(TabPageTemp) Then TabControl1.TabPages.Remove(TabPageTemp)
 
-            Dim MsgErrManipolazione As String = "Immagine non supportata per questa operazione"
-            MsgBox(MsgErrManipolazione, vbCritical + vbOKOnly, "Azione annullata")
+            MsgBox("Immagine non supportata per questa operazione", vbCritical + vbOKOnly, "Azione annullata")
             Exit Sub
         End If
 
@@ -248,7 +248,7 @@ Partial Public Class FormGestionePagineLibro
         Dim LayerImageVar As Boolean
         ' The picture just loaded is layered onto the copied page at the click position. The
         ' opacity comes from the scroll bar.
-        LayerImageVar = AxImageKitPaginaLibro.Effect.LayerImage(HandlePerIncollare, AxImageKitPaginaLibro.ImageHandle, HScrollBarTrasparenzaImmagine.Value, TrasparenzaAbilitata, ColoreDaEliminare, ColoreVerde, ColoreRosso, 255, 255, 255, CInt(MioX), CInt(MioY), True)
+        LayerImageVar = AxImageKitPaginaLibro.Effect.LayerImage(HandlePerIncollare, AxImageKitPaginaLibro.ImageHandle, HScrollBarTrasparenzaImmagine.Value, TrasparenzaAbilitata, ColoreBlu, ColoreVerde, ColoreRosso, 255, 255, 255, MioX, MioY, True)
 
         'gestione memoria
         If HandlePerIncollare <> 0 Then
@@ -257,7 +257,7 @@ Partial Public Class FormGestionePagineLibro
         End If
 
         'Visualizza la pagina in lavoro
-        AxImageKitPaginaLibro.Display(2)
+        AxImageKitPaginaLibro.Display(DispModeConstants.DISP_DISPLAY)
 
         'richiama la gestione pagine del libro
         TabControl1.TabPages.Add(TabPagePaginaLibro)
@@ -286,11 +286,11 @@ Partial Public Class FormGestionePagineLibro
         If ModuloImpostazioni.NumeroUndo < 0 Then
             Exit Sub
         End If
-        Dim mioStr As String = ModuloImpostazioni.NomeCartellaTemporanea & "crealibro_undo_" & ModuloImpostazioni.NumeroUndo.ToString.Trim & ".png"
+        Dim NomeFileUndo As String = ModuloImpostazioni.NomeCartellaTemporanea & "crealibro_undo_" & ModuloImpostazioni.NumeroUndo.ToString.Trim & ".png"
 
         'effettua il caricamento del file dell'immagine nella temporanea
         Try
-            AxImageKitPaginaLibro.File.FileName = mioStr
+            AxImageKitPaginaLibro.File.FileName = NomeFileUndo
 
             'libera la memoria per l'immagine
             If HandlePerIncollare <> 0 Then
@@ -298,12 +298,12 @@ Partial Public Class FormGestionePagineLibro
                 HandlePerIncollare = 0
             End If
 
-            AxImageKitPaginaLibro.File.FileName = mioStr
-            AxImageKitPaginaLibro.File.LoadFile(0)
+            AxImageKitPaginaLibro.File.FileName = NomeFileUndo
+            AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
             HandlePerIncollare = AxImageKitPaginaLibro.CopyImage(AxImageKitPaginaLibro.ImageHandle)
 
             'Visualizza la pagina di base
-            AxImageKitPaginaLibro.Display(2)
+            AxImageKitPaginaLibro.Display(DispModeConstants.DISP_DISPLAY)
 
         Catch ex As Exception
         End Try
@@ -323,34 +323,34 @@ Partial Public Class FormGestionePagineLibro
 
         Dim ImmVideo As System.Drawing.Graphics
         Dim MappaBitsMemoria As System.Drawing.Bitmap
-        Dim Immagine2 As System.Drawing.Bitmap
+        Dim ImmagineRidimensionata As System.Drawing.Bitmap
         Dim PuntoTmp As Integer
         Dim NomeTmp As String
         Dim LarghezzaNuovaImmagine As Integer, AltezzaNuovaImmagine As Integer
         Dim Larghezza As Integer, Altezza As Integer
 
-        Dim Frm As New OpenFileDialog
-        Frm.Title = "Inserimento immagine"
-        Frm.Multiselect = False
-        Frm.Filter = "*.png;*.jpg;*.gif;*.bmp|*.png;*.jpg;*.gif;*.bmp"
+        Dim DialogoImmagine As New OpenFileDialog
+        DialogoImmagine.Title = "Inserimento immagine"
+        DialogoImmagine.Multiselect = False
+        DialogoImmagine.Filter = "*.png;*.jpg;*.gif;*.bmp|*.png;*.jpg;*.gif;*.bmp"
 
-        If Not Frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If Not DialogoImmagine.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
         'Il primo comando lavora sulla pagina che è attivata (quella selezionata nel datagridview)
         AxImageKitPaginaLibro.Edit.Modify()
 
         'Manda in memoria la pagina in lavoro
-        AxImageKitPaginaLibro.Edit.Action = 2
+        AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
 
         'ridimensiona per la pagina intera
-        MappaBitsMemoria = New Bitmap(Frm.FileName)
+        MappaBitsMemoria = New Bitmap(DialogoImmagine.FileName)
         Altezza = MappaBitsMemoria.Height
         Larghezza = MappaBitsMemoria.Width
         LarghezzaNuovaImmagine = 500
         AltezzaNuovaImmagine = 700
-        Immagine2 = New Bitmap(LarghezzaNuovaImmagine, AltezzaNuovaImmagine)
-        ImmVideo = Graphics.FromImage(Immagine2)
+        ImmagineRidimensionata = New Bitmap(LarghezzaNuovaImmagine, AltezzaNuovaImmagine)
+        ImmVideo = Graphics.FromImage(ImmagineRidimensionata)
         'evita sfocature
         ImmVideo.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
 
@@ -366,10 +366,10 @@ Partial Public Class FormGestionePagineLibro
             NomeTmp = ModuloImpostazioni.NomeCartellaTemporanea & "CreaLibro_ridim_" & PuntoTmp.ToString.Trim & ".png"
         End While
 
-        Immagine2.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
+        ImmagineRidimensionata.Save(NomeTmp, System.Drawing.Imaging.ImageFormat.Png)
         ImmVideo.Dispose()
         MappaBitsMemoria.Dispose()
-        Immagine2.Dispose()
+        ImmagineRidimensionata.Dispose()
         My.Application.DoEvents()
 
         NomeImmagineDaIncollare = NomeTmp
@@ -383,7 +383,7 @@ Partial Public Class FormGestionePagineLibro
 
         'carica l'immagine ridimensionata in memoria
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
-        AxImageKitPaginaLibro.File.LoadFile(0)
+        AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
 
         'scrivi pagina intera su sfondo già inserito, senza trasparenza perchè è uno sfondo
         Dim LayerImageVar As Boolean
@@ -593,7 +593,6 @@ Partial Public Class FormGestionePagineLibro
             Exit Sub
         End If
         'importa il testo in formato RTF se possibile
-        Dim NomeFile As String = ImportaTesto.FileName
         Try
             If My.Computer.FileSystem.FileExists(ImportaTesto.FileName) Then
                 ' DirectoryInfo is used here only for the extension of the file path. The
@@ -687,7 +686,7 @@ Partial Public Class FormGestionePagineLibro
 
         'carica l'immagine del testo in memoria
         AxImageKitPaginaLibro.File.FileName = NomeImmagineDaIncollare
-        AxImageKitPaginaLibro.File.LoadFile(0)
+        AxImageKitPaginaLibro.File.LoadFile(LoadFileConstants.ikLoadNormal)
 
         Dim LayerImageVar As Boolean
         LayerImageVar = AxImageKitPaginaLibro.Effect.LayerImage(HandlePerIncollare, AxImageKitPaginaLibro.ImageHandle, HScrollBarTrasparenzaImmagine.Value, Trasparente, 255, 255, 255, 255, 255, 255, 0, 0, True)
@@ -712,7 +711,7 @@ Partial Public Class FormGestionePagineLibro
         SalvaPaginaInLavoro()
 
         'Manda in memoria la pagina in lavoro
-        AxImageKitPaginaLibro.Edit.Action = 2
+        AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
 
         NomeImmagineDaIncollare = NomeFileTmp
         RadioButton1.Checked = Not Trasparente : RadioButton2.Checked = Trasparente ' the click pastes with these
