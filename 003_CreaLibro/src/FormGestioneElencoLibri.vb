@@ -286,10 +286,10 @@ Public Class FormGestioneElencoLibri
         Try
             ArrayImmagine = Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("ImmagineCopertina")
             ImmagineCopertina.AxImageKitPaginaLibro.File.LoadFromStream(ArrayImmagine)
-            Caricato = ImmagineCopertina.AxImageKitPaginaLibro.File.LoadFileMem(0)
-            ImmagineCopertina.AxImageKitPaginaLibro.Display(2)
+            Caricato = ImmagineCopertina.AxImageKitPaginaLibro.File.LoadFileMem(IMAGEKIT7Lib.LoadFileConstants.FILE_LOAD_NORMAL)
+            ImmagineCopertina.AxImageKitPaginaLibro.Display(IMAGEKIT7Lib.DispModeConstants.DISP_DISPLAY)
             ImmagineCopertina.AxImageKitPaginaLibro.File.FileName = ModuloImpostazioni.NomeCartellaCopertine & Format(Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("ID").ToString & ".png", "")
-            Salvato = ImmagineCopertina.AxImageKitPaginaLibro.File.SaveFile(12, 0)
+            Salvato = ImmagineCopertina.AxImageKitPaginaLibro.File.SaveFile(IMAGEKIT7Lib.SaveFileConstants.FILE_SAVE_PNG, 0)
 
         Catch ex As Exception
 
