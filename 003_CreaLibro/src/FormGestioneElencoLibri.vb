@@ -313,7 +313,6 @@ Public Class FormGestioneElencoLibri
     Private Sub ButtonImportaLibro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonImportaLibro.Click
         Dim NomeCartella As String
         Dim NomeCartellaTemporanea As String
-        Dim temp As String
         Dim trovato As Boolean = False
 
         Dim NomeDatabaseEsterno As Boolean = False
@@ -334,7 +333,6 @@ Public Class FormGestioneElencoLibri
 
         'Cerca se esiste già il libro prima di importarlo
 
-        temp = OFDImportaLibro.FileName
         NomeCartella = OFDImportaLibro.SafeFileName
         NomeCartella = Mid(NomeCartella, 1, Len(NomeCartella) - 6)
 
