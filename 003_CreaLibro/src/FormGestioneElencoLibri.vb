@@ -381,22 +381,20 @@ Public Class FormGestioneElencoLibri
 
             My.Application.DoEvents()
             'Sposta file in cartella audio
-            Dim di As New IO.DirectoryInfo(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
-            Dim fi As IO.FileInfo
-            Dim diar1 As IO.FileInfo() = di.GetFiles()
-            For Each fi In diar1
-                If fi.Extension.ToLower = ".mdb" Then
-                    IO.File.Copy(di.FullName & "\" & fi.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & ".mdb", True)
-                    IO.File.Delete(di.FullName & "\" & fi.Name)
+            Dim CartellaAudio As New IO.DirectoryInfo(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
+            Dim FileEstratto As IO.FileInfo
+            For Each FileEstratto In CartellaAudio.GetFiles()
+                If FileEstratto.Extension.ToLower = ".mdb" Then
+                    IO.File.Copy(CartellaAudio.FullName & "\" & FileEstratto.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & ".mdb", True)
+                    IO.File.Delete(CartellaAudio.FullName & "\" & FileEstratto.Name)
                 End If
             Next
             IO.Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_video")
-            Dim fi2 As IO.FileInfo
-            Dim diar2 As IO.FileInfo() = di.GetFiles()
-            For Each fi2 In diar2
-                If fi2.Extension.ToLower = ".wmv" Or fi2.Extension.ToLower = ".avi" Or fi2.Extension.ToLower = ".mpg" Then
-                    IO.File.Copy(di.FullName & "\" & fi2.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "_video\" & fi2.Name, True)
-                    IO.File.Delete(di.FullName & "\" & fi2.Name)
+            Dim FileRimasto As IO.FileInfo
+            For Each FileRimasto In CartellaAudio.GetFiles()
+                If FileRimasto.Extension.ToLower = ".wmv" Or FileRimasto.Extension.ToLower = ".avi" Or FileRimasto.Extension.ToLower = ".mpg" Then
+                    IO.File.Copy(CartellaAudio.FullName & "\" & FileRimasto.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "_video\" & FileRimasto.Name, True)
+                    IO.File.Delete(CartellaAudio.FullName & "\" & FileRimasto.Name)
                 End If
             Next
         Else
@@ -412,22 +410,20 @@ Public Class FormGestioneElencoLibri
 
             My.Application.DoEvents()
             'Sposta file in cartella audio
-            Dim di As New IO.DirectoryInfo(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
-            Dim fi As IO.FileInfo
-            Dim diar1 As IO.FileInfo() = di.GetFiles()
-            For Each fi In diar1
-                If fi.Extension.ToLower = ".mdb" Then
-                    IO.File.Copy(di.FullName & "\" & fi.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & ".mdb", True)
-                    IO.File.Delete(di.FullName & "\" & fi.Name)
+            Dim CartellaAudio As New IO.DirectoryInfo(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
+            Dim FileEstratto As IO.FileInfo
+            For Each FileEstratto In CartellaAudio.GetFiles()
+                If FileEstratto.Extension.ToLower = ".mdb" Then
+                    IO.File.Copy(CartellaAudio.FullName & "\" & FileEstratto.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & ".mdb", True)
+                    IO.File.Delete(CartellaAudio.FullName & "\" & FileEstratto.Name)
                 End If
             Next
             IO.Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_video")
-            Dim fi2 As IO.FileInfo
-            Dim diar2 As IO.FileInfo() = di.GetFiles()
-            For Each fi2 In diar2
-                If fi2.Extension.ToLower = ".wmv" Or fi2.Extension.ToLower = ".avi" Or fi2.Extension.ToLower = ".mpg" Then
-                    IO.File.Copy(di.FullName & "\" & fi2.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "_video\" & fi2.Name, True)
-                    IO.File.Delete(di.FullName & "\" & fi2.Name)
+            Dim FileRimasto As IO.FileInfo
+            For Each FileRimasto In CartellaAudio.GetFiles()
+                If FileRimasto.Extension.ToLower = ".wmv" Or FileRimasto.Extension.ToLower = ".avi" Or FileRimasto.Extension.ToLower = ".mpg" Then
+                    IO.File.Copy(CartellaAudio.FullName & "\" & FileRimasto.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "_video\" & FileRimasto.Name, True)
+                    IO.File.Delete(CartellaAudio.FullName & "\" & FileRimasto.Name)
                 End If
             Next
         End If
