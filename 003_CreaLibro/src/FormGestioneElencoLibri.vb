@@ -312,10 +312,10 @@ Public Class FormGestioneElencoLibri
 
     Private Sub ButtonImportaLibro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonImportaLibro.Click
         Dim NomeCartella As String
-        Dim NomeCartellaTemporanea As String
+        Dim NomeCartellaSenzaNumero As String
         Dim trovato As Boolean = False
 
-        Dim NomeDatabaseEsterno As Boolean = False
+        Dim LibroRinominato As Boolean = False
 
 
         Dim OFDImportaLibro As New OpenFileDialog
@@ -343,18 +343,18 @@ Public Class FormGestioneElencoLibri
 
             If MsgBox("Un libro con questo nome è già presente in biblioteca. Devo inserire il libro con un nuovo nome?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Libro già presente nel database") = MsgBoxResult.Yes Then
                 'Inserisci il libro 
-                NomeCartellaTemporanea = Mid(NomeCartella, 1, Len(NomeCartella) - 1)
+                NomeCartellaSenzaNumero = Mid(NomeCartella, 1, Len(NomeCartella) - 1)
                 trovato = False
                 Dim q As Integer
                 q = 0
                 Do
                     q = q + 1
-                    If IO.File.Exists(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartellaTemporanea & q.ToString & ".mdb") = True Then
+                    If IO.File.Exists(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartellaSenzaNumero & q.ToString & ".mdb") = True Then
                         trovato = True
                     Else
-                        NomeCartella = NomeCartellaTemporanea & q.ToString
+                        NomeCartella = NomeCartellaSenzaNumero & q.ToString
                         trovato = False
-                        NomeDatabaseEsterno = True
+                        LibroRinominato = True
                     End If
                 Loop While trovato = True
 
@@ -369,7 +369,7 @@ Public Class FormGestioneElencoLibri
 
         Archivio = New ZipFile(OFDImportaLibro.FileName)
 
-        If Not NomeDatabaseEsterno Then
+        If Not LibroRinominato Then
 
             Archivio.ExtractAll(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
             Elenco_libriBindingSource.Position = Elenco_libriBindingSource.IndexOf(Elenco_libriBindingSource.AddNew())
