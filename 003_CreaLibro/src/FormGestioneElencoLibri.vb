@@ -449,16 +449,16 @@ Public Class FormGestioneElencoLibri
 
         ' scegli posizione di salvataggio del file
 
-        Dim FBDImportaLibro As New FolderBrowserDialog
+        Dim FBDEsportaLibro As New FolderBrowserDialog
 
-        FBDImportaLibro.ShowNewFolderButton = True
-        FBDImportaLibro.Description = "Seleziona dove creare la copia del libro"
+        FBDEsportaLibro.ShowNewFolderButton = True
+        FBDEsportaLibro.Description = "Seleziona dove creare la copia del libro"
 
-        If FBDImportaLibro.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+        If FBDEsportaLibro.ShowDialog() <> Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
         Dim PercorsoFileEsportazione As String
-        PercorsoFileEsportazione = FBDImportaLibro.SelectedPath
+        PercorsoFileEsportazione = FBDEsportaLibro.SelectedPath
         PercorsoFileEsportazione = PercorsoFileEsportazione & "\"
         PercorsoFileEsportazione = PercorsoFileEsportazione + Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("nomeMDB_Cartella")
         PercorsoFileEsportazione = PercorsoFileEsportazione & ".libro"
