@@ -132,12 +132,12 @@ Public Class FormGestioneElencoLibri
                     End Try
 
                     Try
-                        Dim SorgeDatabase As String
+                        Dim SorgenteDatabase As String
                         Dim DestinazioneDatabase As String
 
-                        SorgeDatabase = My.Application.Info.DirectoryPath & "\ModelloLibro.mdb"
+                        SorgenteDatabase = My.Application.Info.DirectoryPath & "\ModelloLibro.mdb"
                         DestinazioneDatabase = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "." & "mdb"
-                        IO.File.Copy(SorgeDatabase, DestinazioneDatabase)
+                        IO.File.Copy(SorgenteDatabase, DestinazioneDatabase)
                     Catch ex As Exception
                         MsgBox("Problema nella creazione del database vuoto: possibile perdita di dati", MsgBoxStyle.Critical, "Errore n. 002")
                     End Try
@@ -221,10 +221,10 @@ Public Class FormGestioneElencoLibri
 
             ' Elimina dati nel database
             If Not String.IsNullOrEmpty(NomeCartella) Then
-                Dim NomeCartellaDatabase As String
-                NomeCartellaDatabase = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & ".mdb"
+                Dim NomeFileDatabase As String
+                NomeFileDatabase = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & ".mdb"
                 Try
-                    IO.File.Delete(NomeCartellaDatabase)
+                    IO.File.Delete(NomeFileDatabase)
                 Catch ex As Exception
                 End Try
 
