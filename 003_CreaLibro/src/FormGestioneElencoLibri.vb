@@ -4,10 +4,8 @@ Public Class FormGestioneElencoLibri
     Dim Azione As String = ""
 
     Private Sub FormGestioneElencoLibri_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim PathDB As String
         'carico lemodifiche al database
-        PathDB = ModuloImpostazioni.NomeFileBiblioteca
-        My.Settings.RunTimeLibriConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & PathDB
+        My.Settings.RunTimeLibriConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & ModuloImpostazioni.NomeFileBiblioteca
 
         Me.Elenco_libriTableAdapter.Fill(Me.GestioneLibriDataSet.elenco_libri)
         Me.Elenco_libriBindingSource.MoveFirst()
