@@ -29,16 +29,14 @@ Public Class FormAvvio
     ''' HICON, then sets the hotspot in pixels from the image's top-left corner.
     ''' </summary>
     Public Shared Function CreaCursore(ByVal bmp As System.Drawing.Bitmap, ByVal xHotSpot As Integer, ByVal yHotSpot As Integer) As System.Windows.Forms.Cursor
-        Dim tmp As New IconInfo
-        Dim ptr As IntPtr
-        ptr = bmp.GetHicon
-        InfoIcona(ptr, tmp)
-        tmp.xHotspot = xHotSpot
-        tmp.yHotspot = yHotSpot
+        Dim InfoCursore As New IconInfo
+        InfoIcona(bmp.GetHicon, InfoCursore)
+        InfoCursore.xHotspot = xHotSpot
+        InfoCursore.yHotspot = yHotSpot
         ' With fIcon False, CreateIconIndirect makes a cursor and uses the given hotspot. An icon
         ' would ignore it.
-        tmp.fIcon = False
-        Return New System.Windows.Forms.Cursor(Icona(tmp))
+        InfoCursore.fIcon = False
+        Return New System.Windows.Forms.Cursor(Icona(InfoCursore))
     End Function
 
 
