@@ -4,10 +4,8 @@ Public Class FormGestioneElencoLibri
     Dim Azione As String = ""
 
     Private Sub FormGestioneElencoLibri_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim PathDB As String
         'carico lemodifiche al database
-        PathDB = ModuloImpostazioni.NomeFileBiblioteca
-        My.Settings.RunTimeLibriConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & PathDB
+        My.Settings.RunTimeLibriConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & ModuloImpostazioni.NomeFileBiblioteca
 
         Me.Elenco_libriTableAdapter.Fill(Me.GestioneLibriDataSet.elenco_libri)
         Me.Elenco_libriBindingSource.MoveFirst()
@@ -132,12 +130,12 @@ Public Class FormGestioneElencoLibri
                     End Try
 
                     Try
-                        Dim SorgeDatabase As String
+                        Dim SorgenteDatabase As String
                         Dim DestinazioneDatabase As String
 
-                        SorgeDatabase = My.Application.Info.DirectoryPath & "\ModelloLibro.mdb"
+                        SorgenteDatabase = My.Application.Info.DirectoryPath & "\ModelloLibro.mdb"
                         DestinazioneDatabase = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "." & "mdb"
-                        IO.File.Copy(SorgeDatabase, DestinazioneDatabase)
+                        IO.File.Copy(SorgenteDatabase, DestinazioneDatabase)
                     Catch ex As Exception
                         MsgBox("Problema nella creazione del database vuoto: possibile perdita di dati", MsgBoxStyle.Critical, "Errore n. 002")
                     End Try
@@ -221,10 +219,10 @@ Public Class FormGestioneElencoLibri
 
             ' Elimina dati nel database
             If Not String.IsNullOrEmpty(NomeCartella) Then
-                Dim NomeCartellaDatabase As String
-                NomeCartellaDatabase = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & ".mdb"
+                Dim NomeFileDatabase As String
+                NomeFileDatabase = ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & ".mdb"
                 Try
-                    IO.File.Delete(NomeCartellaDatabase)
+                    IO.File.Delete(NomeFileDatabase)
                 Catch ex As Exception
                 End Try
 
@@ -286,10 +284,10 @@ Public Class FormGestioneElencoLibri
         Try
             ArrayImmagine = Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("ImmagineCopertina")
             ImmagineCopertina.AxImageKitPaginaLibro.File.LoadFromStream(ArrayImmagine)
-            Caricato = ImmagineCopertina.AxImageKitPaginaLibro.File.LoadFileMem(0)
-            ImmagineCopertina.AxImageKitPaginaLibro.Display(2)
+            Caricato = ImmagineCopertina.AxImageKitPaginaLibro.File.LoadFileMem(IMAGEKIT7Lib.LoadFileConstants.FILE_LOAD_NORMAL)
+            ImmagineCopertina.AxImageKitPaginaLibro.Display(IMAGEKIT7Lib.DispModeConstants.DISP_DISPLAY)
             ImmagineCopertina.AxImageKitPaginaLibro.File.FileName = ModuloImpostazioni.NomeCartellaCopertine & Format(Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("ID").ToString & ".png", "")
-            Salvato = ImmagineCopertina.AxImageKitPaginaLibro.File.SaveFile(12, 0)
+            Salvato = ImmagineCopertina.AxImageKitPaginaLibro.File.SaveFile(IMAGEKIT7Lib.SaveFileConstants.FILE_SAVE_PNG, 0)
 
         Catch ex As Exception
 
@@ -312,11 +310,10 @@ Public Class FormGestioneElencoLibri
 
     Private Sub ButtonImportaLibro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonImportaLibro.Click
         Dim NomeCartella As String
-        Dim NomeCartellaTemporanea As String
-        Dim temp As String
+        Dim NomeCartellaSenzaNumero As String
         Dim trovato As Boolean = False
 
-        Dim NomeDatabaseEsterno As Boolean = False
+        Dim LibroRinominato As Boolean = False
 
 
         Dim OFDImportaLibro As New OpenFileDialog
@@ -334,7 +331,6 @@ Public Class FormGestioneElencoLibri
 
         'Cerca se esiste già il libro prima di importarlo
 
-        temp = OFDImportaLibro.FileName
         NomeCartella = OFDImportaLibro.SafeFileName
         NomeCartella = Mid(NomeCartella, 1, Len(NomeCartella) - 6)
 
@@ -345,18 +341,18 @@ Public Class FormGestioneElencoLibri
 
             If MsgBox("Un libro con questo nome è già presente in biblioteca. Devo inserire il libro con un nuovo nome?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Libro già presente nel database") = MsgBoxResult.Yes Then
                 'Inserisci il libro 
-                NomeCartellaTemporanea = Mid(NomeCartella, 1, Len(NomeCartella) - 1)
+                NomeCartellaSenzaNumero = Mid(NomeCartella, 1, Len(NomeCartella) - 1)
                 trovato = False
                 Dim q As Integer
                 q = 0
                 Do
                     q = q + 1
-                    If IO.File.Exists(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartellaTemporanea & q.ToString & ".mdb") = True Then
+                    If IO.File.Exists(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartellaSenzaNumero & q.ToString & ".mdb") = True Then
                         trovato = True
                     Else
-                        NomeCartella = NomeCartellaTemporanea & q.ToString
+                        NomeCartella = NomeCartellaSenzaNumero & q.ToString
                         trovato = False
-                        NomeDatabaseEsterno = True
+                        LibroRinominato = True
                     End If
                 Loop While trovato = True
 
@@ -371,7 +367,7 @@ Public Class FormGestioneElencoLibri
 
         Archivio = New ZipFile(OFDImportaLibro.FileName)
 
-        If Not NomeDatabaseEsterno Then
+        If Not LibroRinominato Then
 
             Archivio.ExtractAll(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
             Elenco_libriBindingSource.Position = Elenco_libriBindingSource.IndexOf(Elenco_libriBindingSource.AddNew())
@@ -383,22 +379,20 @@ Public Class FormGestioneElencoLibri
 
             My.Application.DoEvents()
             'Sposta file in cartella audio
-            Dim di As New IO.DirectoryInfo(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
-            Dim fi As IO.FileInfo
-            Dim diar1 As IO.FileInfo() = di.GetFiles()
-            For Each fi In diar1
-                If fi.Extension.ToLower = ".mdb" Then
-                    IO.File.Copy(di.FullName & "\" & fi.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & ".mdb", True)
-                    IO.File.Delete(di.FullName & "\" & fi.Name)
+            Dim CartellaAudio As New IO.DirectoryInfo(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
+            Dim FileEstratto As IO.FileInfo
+            For Each FileEstratto In CartellaAudio.GetFiles()
+                If FileEstratto.Extension.ToLower = ".mdb" Then
+                    IO.File.Copy(CartellaAudio.FullName & "\" & FileEstratto.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & ".mdb", True)
+                    IO.File.Delete(CartellaAudio.FullName & "\" & FileEstratto.Name)
                 End If
             Next
             IO.Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_video")
-            Dim fi2 As IO.FileInfo
-            Dim diar2 As IO.FileInfo() = di.GetFiles()
-            For Each fi2 In diar2
-                If fi2.Extension.ToLower = ".wmv" Or fi2.Extension.ToLower = ".avi" Or fi2.Extension.ToLower = ".mpg" Then
-                    IO.File.Copy(di.FullName & "\" & fi2.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "_video\" & fi2.Name, True)
-                    IO.File.Delete(di.FullName & "\" & fi2.Name)
+            Dim FileRimasto As IO.FileInfo
+            For Each FileRimasto In CartellaAudio.GetFiles()
+                If FileRimasto.Extension.ToLower = ".wmv" Or FileRimasto.Extension.ToLower = ".avi" Or FileRimasto.Extension.ToLower = ".mpg" Then
+                    IO.File.Copy(CartellaAudio.FullName & "\" & FileRimasto.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "_video\" & FileRimasto.Name, True)
+                    IO.File.Delete(CartellaAudio.FullName & "\" & FileRimasto.Name)
                 End If
             Next
         Else
@@ -414,22 +408,20 @@ Public Class FormGestioneElencoLibri
 
             My.Application.DoEvents()
             'Sposta file in cartella audio
-            Dim di As New IO.DirectoryInfo(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
-            Dim fi As IO.FileInfo
-            Dim diar1 As IO.FileInfo() = di.GetFiles()
-            For Each fi In diar1
-                If fi.Extension.ToLower = ".mdb" Then
-                    IO.File.Copy(di.FullName & "\" & fi.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & ".mdb", True)
-                    IO.File.Delete(di.FullName & "\" & fi.Name)
+            Dim CartellaAudio As New IO.DirectoryInfo(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_audio")
+            Dim FileEstratto As IO.FileInfo
+            For Each FileEstratto In CartellaAudio.GetFiles()
+                If FileEstratto.Extension.ToLower = ".mdb" Then
+                    IO.File.Copy(CartellaAudio.FullName & "\" & FileEstratto.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & ".mdb", True)
+                    IO.File.Delete(CartellaAudio.FullName & "\" & FileEstratto.Name)
                 End If
             Next
             IO.Directory.CreateDirectory(ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & "\" & NomeCartella & "_video")
-            Dim fi2 As IO.FileInfo
-            Dim diar2 As IO.FileInfo() = di.GetFiles()
-            For Each fi2 In diar2
-                If fi2.Extension.ToLower = ".wmv" Or fi2.Extension.ToLower = ".avi" Or fi2.Extension.ToLower = ".mpg" Then
-                    IO.File.Copy(di.FullName & "\" & fi2.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "_video\" & fi2.Name, True)
-                    IO.File.Delete(di.FullName & "\" & fi2.Name)
+            Dim FileRimasto As IO.FileInfo
+            For Each FileRimasto In CartellaAudio.GetFiles()
+                If FileRimasto.Extension.ToLower = ".wmv" Or FileRimasto.Extension.ToLower = ".avi" Or FileRimasto.Extension.ToLower = ".mpg" Then
+                    IO.File.Copy(CartellaAudio.FullName & "\" & FileRimasto.Name, ModuloImpostazioni.NomeCartellaDataBaseLibriUtente & NomeCartella & "_video\" & FileRimasto.Name, True)
+                    IO.File.Delete(CartellaAudio.FullName & "\" & FileRimasto.Name)
                 End If
             Next
         End If
@@ -455,16 +447,16 @@ Public Class FormGestioneElencoLibri
 
         ' scegli posizione di salvataggio del file
 
-        Dim FBDImportaLibro As New FolderBrowserDialog
+        Dim FBDEsportaLibro As New FolderBrowserDialog
 
-        FBDImportaLibro.ShowNewFolderButton = True
-        FBDImportaLibro.Description = "Seleziona dove creare la copia del libro"
+        FBDEsportaLibro.ShowNewFolderButton = True
+        FBDEsportaLibro.Description = "Seleziona dove creare la copia del libro"
 
-        If FBDImportaLibro.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+        If FBDEsportaLibro.ShowDialog() <> Windows.Forms.DialogResult.OK Then
             Exit Sub
         End If
         Dim PercorsoFileEsportazione As String
-        PercorsoFileEsportazione = FBDImportaLibro.SelectedPath
+        PercorsoFileEsportazione = FBDEsportaLibro.SelectedPath
         PercorsoFileEsportazione = PercorsoFileEsportazione & "\"
         PercorsoFileEsportazione = PercorsoFileEsportazione + Elenco_libriBindingSource.Item(Elenco_libriBindingSource.Position)("nomeMDB_Cartella")
         PercorsoFileEsportazione = PercorsoFileEsportazione & ".libro"
