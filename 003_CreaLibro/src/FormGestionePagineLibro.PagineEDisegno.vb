@@ -43,7 +43,7 @@ Partial Public Class FormGestionePagineLibro
                 .ShowHelp = False
                 ' Show the dialog
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                    StileTestoSelezionato.couleur_fond = .Color
+                    StileTestoSelezionato.ColoreSfondo = .Color
                     ' Read back after the dialog closes, because the user may have changed the
                     ' custom colour slots.
                     customColors = .CustomColors

@@ -357,19 +357,19 @@ Partial Public Class FormGestionePagineLibro
 			' SelectionFont is Nothing when the selection mixes fonts. The access on Ff then
 			' throws, and the catch leaves the remaining style fields as they were.
 			Dim Ff As Font = RTF_Testo.SelectionFont
-			StileTestoSelezionato.ImpostazioniCompleteCaratteri = Ff.FontFamily
-			StileTestoSelezionato.taille = Ff.Size
+			StileTestoSelezionato.FamigliaCaratteri = Ff.FontFamily
+			StileTestoSelezionato.Dimensione = Ff.Size
 			StileTestoSelezionato.Grassetto = Ff.Bold
 			StileTestoSelezionato.Corsivo = Ff.Italic
 			StileTestoSelezionato.Sottolineato = Ff.Underline
-			StileTestoSelezionato.barre = Ff.Strikeout
+			StileTestoSelezionato.Barrato = Ff.Strikeout
 
 			' Recupera il colore del testo
-			StileTestoSelezionato.couleur = RTF_Testo.SelectionColor
+			StileTestoSelezionato.Colore = RTF_Testo.SelectionColor
 			My.Settings.ForeColorTestoPagina = RTF_Testo.SelectionColor
 
 			' Recupera il colore dello sfondo
-			StileTestoSelezionato.couleur_fond = RTF_Testo.SelectionBackColor
+			StileTestoSelezionato.ColoreSfondo = RTF_Testo.SelectionBackColor
 
 		Catch ex As Exception
 		End Try
@@ -387,10 +387,10 @@ Partial Public Class FormGestionePagineLibro
 			If StileTestoSelezionato.Grassetto = True Then Stile = FontStyle.Bold
 			If StileTestoSelezionato.Corsivo = True Then Stile = Stile + FontStyle.Italic
 			If StileTestoSelezionato.Sottolineato = True Then Stile = Stile + FontStyle.Underline
-			If StileTestoSelezionato.barre = True Then Stile = Stile + FontStyle.Strikeout
+			If StileTestoSelezionato.Barrato = True Then Stile = Stile + FontStyle.Strikeout
 
-			Dim f As New Font(StileTestoSelezionato.ImpostazioniCompleteCaratteri, _
-				StileTestoSelezionato.taille, Stile)
+			Dim f As New Font(StileTestoSelezionato.FamigliaCaratteri, _
+				StileTestoSelezionato.Dimensione, Stile)
 
 
 			' Il codice sotto fa in modo che il ritorno al(l'ultimo) font che l'utente 
@@ -399,10 +399,10 @@ Partial Public Class FormGestionePagineLibro
 
 			RTF_Testo.SelectionFont = f
 			' Restiuisce il colore di sfondo
-			RTF_Testo.SelectionBackColor = StileTestoSelezionato.couleur_fond
+			RTF_Testo.SelectionBackColor = StileTestoSelezionato.ColoreSfondo
 
 			' Restituisce il colore del testo
-			RTF_Testo.SelectionColor = StileTestoSelezionato.couleur
+			RTF_Testo.SelectionColor = StileTestoSelezionato.Colore
 		Catch ex As Exception
 		End Try
 	End Sub
@@ -467,16 +467,16 @@ Partial Public Class FormGestionePagineLibro
 				.MinSize = 8
 
 				If .ShowDialog() = DialogResult.OK Then
-					StileTestoSelezionato.ImpostazioniCompleteCaratteri = .Font.FontFamily
+					StileTestoSelezionato.FamigliaCaratteri = .Font.FontFamily
 					StileTestoSelezionato.Grassetto = .Font.Bold
 					StileTestoSelezionato.Corsivo = .Font.Italic
 					StileTestoSelezionato.Sottolineato = .Font.Underline
-					StileTestoSelezionato.barre = .Font.Strikeout
-					StileTestoSelezionato.taille = .Font.SizeInPoints
-					StileTestoSelezionato.couleur = .Color
+					StileTestoSelezionato.Barrato = .Font.Strikeout
+					StileTestoSelezionato.Dimensione = .Font.SizeInPoints
+					StileTestoSelezionato.Colore = .Color
 					' Accepting the dialog resets the selection background to the box's
 					' background.
-					StileTestoSelezionato.couleur_fond = RTF_Testo.BackColor
+					StileTestoSelezionato.ColoreSfondo = RTF_Testo.BackColor
 
 				End If
 			End With
@@ -521,7 +521,7 @@ Partial Public Class FormGestionePagineLibro
 				.SolidColorOnly = True
 				.ShowHelp = False
 				If .ShowDialog() = DialogResult.OK Then
-					StileTestoSelezionato.couleur = .Color
+					StileTestoSelezionato.Colore = .Color
 					VetCustomColors = .CustomColors
 				End If
 				clr.Reset()

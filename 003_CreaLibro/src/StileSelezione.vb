@@ -3,12 +3,12 @@
 ''' applied again.
 ''' </summary>
 Public Class StileSelezione
-    Public ImpostazioniCompleteCaratteri As FontFamily
-    Public taille As Single
+    Public FamigliaCaratteri As FontFamily
+    Public Dimensione As Single
     Public Grassetto As Boolean
     Public Corsivo As Boolean
     Public Sottolineato As Boolean
-    Public barre As Boolean
-    Public couleur As Color
-    Public couleur_fond As Color
+    Public Barrato As Boolean
+    Public Colore As Color
+    Public ColoreSfondo As Color
 End Class
