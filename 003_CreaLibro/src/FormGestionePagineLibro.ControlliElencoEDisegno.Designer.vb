@@ -31,7 +31,7 @@ Partial Class FormGestionePagineLibro
     Friend WithEvents ButtonFill As System.Windows.Forms.Button
     Friend WithEvents ButtonCatturaColore As System.Windows.Forms.Button
     Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents ButtonSelezioneLazo As System.Windows.Forms.Button
+    Friend WithEvents ButtonSelezioneRettangolare As System.Windows.Forms.Button
     Friend WithEvents ButtonFontGrafico As System.Windows.Forms.Button
     Friend WithEvents ButtonInserisciTestoGrafico As System.Windows.Forms.Button
     Friend WithEvents HScrollBarSpessore As System.Windows.Forms.HScrollBar

@@ -82,7 +82,7 @@ Partial Class FormGestionePagineLibro
         Me.ButtonRettangolo = New System.Windows.Forms.Button
         Me.ButtonLineaCurva = New System.Windows.Forms.Button
         Me.ButtonLinea = New System.Windows.Forms.Button
-        Me.ButtonSelezioneLazo = New System.Windows.Forms.Button
+        Me.ButtonSelezioneRettangolare = New System.Windows.Forms.Button
         Me.ButtonCatturaColore = New System.Windows.Forms.Button
         Me.ButtonGomma = New System.Windows.Forms.Button
         Me.HScrollBarSpessore = New System.Windows.Forms.HScrollBar
@@ -602,7 +602,7 @@ Partial Class FormGestionePagineLibro
         Me.Panel2.Controls.Add(Me.ButtonRettangolo)
         Me.Panel2.Controls.Add(Me.ButtonLineaCurva)
         Me.Panel2.Controls.Add(Me.ButtonLinea)
-        Me.Panel2.Controls.Add(Me.ButtonSelezioneLazo)
+        Me.Panel2.Controls.Add(Me.ButtonSelezioneRettangolare)
         Me.Panel2.Controls.Add(Me.ButtonCatturaColore)
         Me.Panel2.Controls.Add(Me.ButtonGomma)
         Me.Panel2.Controls.Add(Me.HScrollBarSpessore)
@@ -950,17 +950,17 @@ Partial Class FormGestionePagineLibro
         Me.ToolTip1.SetToolTip(Me.ButtonLinea, "Linea")
         Me.ButtonLinea.UseVisualStyleBackColor = True
         '
-        'ButtonSelezioneLazo
+        'ButtonSelezioneRettangolare
         '
-        Me.ButtonSelezioneLazo.BackgroundImage = CType(resources.GetObject("ButtonSelezioneLazo.BackgroundImage"), System.Drawing.Image)
-        Me.ButtonSelezioneLazo.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
-        Me.ButtonSelezioneLazo.Font = New System.Drawing.Font("Tahoma", 5.0!)
-        Me.ButtonSelezioneLazo.Location = New System.Drawing.Point(7, 68)
-        Me.ButtonSelezioneLazo.Name = "ButtonSelezioneLazo"
-        Me.ButtonSelezioneLazo.Size = New System.Drawing.Size(68, 45)
-        Me.ButtonSelezioneLazo.TabIndex = 23
-        Me.ToolTip1.SetToolTip(Me.ButtonSelezioneLazo, "Selezione rettangolare")
-        Me.ButtonSelezioneLazo.UseVisualStyleBackColor = True
+        Me.ButtonSelezioneRettangolare.BackgroundImage = CType(resources.GetObject("ButtonSelezioneRettangolare.BackgroundImage"), System.Drawing.Image)
+        Me.ButtonSelezioneRettangolare.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.ButtonSelezioneRettangolare.Font = New System.Drawing.Font("Tahoma", 5.0!)
+        Me.ButtonSelezioneRettangolare.Location = New System.Drawing.Point(7, 68)
+        Me.ButtonSelezioneRettangolare.Name = "ButtonSelezioneRettangolare"
+        Me.ButtonSelezioneRettangolare.Size = New System.Drawing.Size(68, 45)
+        Me.ButtonSelezioneRettangolare.TabIndex = 23
+        Me.ToolTip1.SetToolTip(Me.ButtonSelezioneRettangolare, "Selezione rettangolare")
+        Me.ButtonSelezioneRettangolare.UseVisualStyleBackColor = True
         '
         'ButtonCatturaColore
         '

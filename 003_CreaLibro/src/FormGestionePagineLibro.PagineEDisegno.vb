@@ -455,7 +455,7 @@ Partial Public Class FormGestionePagineLibro
         AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditFont
     End Sub
 
-    Private Sub ButtonSelezioneRettangolare_Click(sender As Object, e As System.EventArgs) Handles ButtonSelezioneLazo.Click
+    Private Sub ButtonSelezioneRettangolare_Click(sender As Object, e As System.EventArgs) Handles ButtonSelezioneRettangolare.Click
         AxImageKitPaginaLibro.Edit.Action = SelEditFuncConstants.ikEditSelectRectangle
     End Sub
 
