@@ -54,7 +54,7 @@ namespace NSpeechKitX64Lib {
                 helper.m_dwCookie = pdwCookie;
                 // The delegate is assigned after Advise, so an event that fires in between reaches
                 // the null check in ClientHasEvent instead of a handler.
-                helper.m_ClientHasEventDelegate = (_INChantAudioEvents_ClientHasEventEventHandler)Delegate;
+                helper.m_ClientHasEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
@@ -114,7 +114,7 @@ namespace NSpeechKitX64Lib {
             IConnectionPoint pCP = null;
             Guid riid = new Guid(new byte[] { 0x63, 0xda, 0x13, 0x7c, 0xd4, 0x89, 0x4e, 0x46, 0xab, 0xc7, 0x82, 0x49, 0xfa, 0x52, 0xc0, 60 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -178,7 +178,7 @@ namespace NSpeechKitX64Lib {
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ClientHasEventDelegate = (_INChantTTSEvents_ClientHasEventEventHandler)Delegate;
+                helper.m_ClientHasEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
@@ -227,7 +227,7 @@ namespace NSpeechKitX64Lib {
             IConnectionPoint pCP = null;
             Guid riid = new Guid(new byte[] { 0x37, 0xae, 0x48, 0x9e, 0xc2, 40, 0x21, 0x48, 0xa8, 0x3b, 0x7f, 0x7f, 0xce, 90, 0x34, 0x3b });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -306,7 +306,7 @@ namespace NSpeechKitX64Lib {
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ClientCommandTableEventDelegate = (_INChantSREvents_ClientCommandTableEventEventHandler)Delegate;
+                helper.m_ClientCommandTableEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
@@ -355,7 +355,7 @@ namespace NSpeechKitX64Lib {
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ClientFocusControlEventDelegate = (_INChantSREvents_ClientFocusControlEventEventHandler)Delegate;
+                helper.m_ClientFocusControlEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
@@ -400,7 +400,7 @@ namespace NSpeechKitX64Lib {
             IConnectionPoint pCP = null;
             Guid riid = new Guid(new byte[] { 0x6d, 0xea, 0x2b, 0xe8, 0xaf, 0xa6, 0x44, 0x48, 0x81, 0xea, 0x80, 14, 0xf6, 0x43, 0xe9, 6 });
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -414,7 +414,7 @@ namespace NSpeechKitX64Lib {
                 int pdwCookie = 0;
                 this.m_ConnectionPoint.Advise(helper, out pdwCookie);
                 helper.m_dwCookie = pdwCookie;
-                helper.m_ClientHasEventDelegate = (_INChantSREvents_ClientHasEventEventHandler)Delegate;
+                helper.m_ClientHasEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
