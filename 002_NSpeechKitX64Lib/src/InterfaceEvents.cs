@@ -107,12 +107,12 @@ namespace NSpeechKitX64Lib {
         }
 
         /// <summary>
-        /// Looks up the connection point for this event interface id and starts an empty helper
-        /// list. Guid(byte[]) requires exactly 16 bytes.
+        /// Looks up the connection point for the sink interface's id and starts an empty helper
+        /// list.
         /// </summary>
         private void Init() {
             IConnectionPoint pCP = null;
-            Guid riid = new Guid(new byte[] { 0x63, 0xda, 0x13, 0x7c, 0xd4, 0x89, 0x4e, 0x46, 0xab, 0xc7, 0x82, 0x49, 0xfa, 0x52, 0xc0, 60 });
+            Guid riid = typeof(_INChantAudioEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
             this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
@@ -225,7 +225,7 @@ namespace NSpeechKitX64Lib {
         /// </summary>
         private void Init() {
             IConnectionPoint pCP = null;
-            Guid riid = new Guid(new byte[] { 0x37, 0xae, 0x48, 0x9e, 0xc2, 40, 0x21, 0x48, 0xa8, 0x3b, 0x7f, 0x7f, 0xce, 90, 0x34, 0x3b });
+            Guid riid = typeof(_INChantTTSEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
             this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
@@ -398,7 +398,7 @@ namespace NSpeechKitX64Lib {
         /// </summary>
         private void Init() {
             IConnectionPoint pCP = null;
-            Guid riid = new Guid(new byte[] { 0x6d, 0xea, 0x2b, 0xe8, 0xaf, 0xa6, 0x44, 0x48, 0x81, 0xea, 0x80, 14, 0xf6, 0x43, 0xe9, 6 });
+            Guid riid = typeof(_INChantSREvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
             this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
