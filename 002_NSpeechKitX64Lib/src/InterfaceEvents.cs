@@ -47,11 +47,9 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantAudioEvents_SinkHelper helper = new _INChantAudioEvents_SinkHelper();
-                int pdwCookie = 0;
                 // The cookie is known only after Advise returns. If Advise throws, the helper is
                 // never added to the list.
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 // The delegate is assigned after Advise, so an event that fires in between reaches
                 // the null check in ClientHasEvent instead of a handler.
                 helper.m_ClientHasEventDelegate = Delegate;
@@ -175,9 +173,7 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantTTSEvents_SinkHelper helper = new _INChantTTSEvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_ClientHasEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
@@ -303,9 +299,7 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantSREvents_SinkHelper helper = new _INChantSREvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_ClientCommandTableEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
@@ -352,9 +346,7 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantSREvents_SinkHelper helper = new _INChantSREvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_ClientFocusControlEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
@@ -411,9 +403,7 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantSREvents_SinkHelper helper = new _INChantSREvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 helper.m_ClientHasEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
