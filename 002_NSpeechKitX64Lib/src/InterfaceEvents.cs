@@ -47,14 +47,12 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantAudioEvents_SinkHelper helper = new _INChantAudioEvents_SinkHelper();
-                int pdwCookie = 0;
                 // The cookie is known only after Advise returns. If Advise throws, the helper is
                 // never added to the list.
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
                 // The delegate is assigned after Advise, so an event that fires in between reaches
                 // the null check in ClientHasEvent instead of a handler.
-                helper.m_ClientHasEventDelegate = (_INChantAudioEvents_ClientHasEventEventHandler)Delegate;
+                helper.m_ClientHasEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
@@ -107,14 +105,14 @@ namespace NSpeechKitX64Lib {
         }
 
         /// <summary>
-        /// Looks up the connection point for this event interface id and starts an empty helper
-        /// list. Guid(byte[]) requires exactly 16 bytes.
+        /// Looks up the connection point for the sink interface's id and starts an empty helper
+        /// list.
         /// </summary>
         private void Init() {
             IConnectionPoint pCP = null;
-            Guid riid = new Guid(new byte[] { 0x63, 0xda, 0x13, 0x7c, 0xd4, 0x89, 0x4e, 0x46, 0xab, 0xc7, 0x82, 0x49, 0xfa, 0x52, 0xc0, 60 });
+            Guid riid = typeof(_INChantAudioEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -175,10 +173,8 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantTTSEvents_SinkHelper helper = new _INChantTTSEvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
-                helper.m_ClientHasEventDelegate = (_INChantTTSEvents_ClientHasEventEventHandler)Delegate;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
+                helper.m_ClientHasEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
@@ -225,9 +221,9 @@ namespace NSpeechKitX64Lib {
         /// </summary>
         private void Init() {
             IConnectionPoint pCP = null;
-            Guid riid = new Guid(new byte[] { 0x37, 0xae, 0x48, 0x9e, 0xc2, 40, 0x21, 0x48, 0xa8, 0x3b, 0x7f, 0x7f, 0xce, 90, 0x34, 0x3b });
+            Guid riid = typeof(_INChantTTSEvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -303,10 +299,8 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantSREvents_SinkHelper helper = new _INChantSREvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
-                helper.m_ClientCommandTableEventDelegate = (_INChantSREvents_ClientCommandTableEventEventHandler)Delegate;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
+                helper.m_ClientCommandTableEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
@@ -352,10 +346,8 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantSREvents_SinkHelper helper = new _INChantSREvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
-                helper.m_ClientFocusControlEventDelegate = (_INChantSREvents_ClientFocusControlEventEventHandler)Delegate;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
+                helper.m_ClientFocusControlEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
@@ -398,9 +390,9 @@ namespace NSpeechKitX64Lib {
         /// </summary>
         private void Init() {
             IConnectionPoint pCP = null;
-            Guid riid = new Guid(new byte[] { 0x6d, 0xea, 0x2b, 0xe8, 0xaf, 0xa6, 0x44, 0x48, 0x81, 0xea, 0x80, 14, 0xf6, 0x43, 0xe9, 6 });
+            Guid riid = typeof(_INChantSREvents).GUID;
             this.m_ConnectionPointContainer.FindConnectionPoint(ref riid, out pCP);
-            this.m_ConnectionPoint = (IConnectionPoint)pCP;
+            this.m_ConnectionPoint = pCP;
             this.m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -411,10 +403,8 @@ namespace NSpeechKitX64Lib {
                     this.Init();
                 }
                 _INChantSREvents_SinkHelper helper = new _INChantSREvents_SinkHelper();
-                int pdwCookie = 0;
-                this.m_ConnectionPoint.Advise(helper, out pdwCookie);
-                helper.m_dwCookie = pdwCookie;
-                helper.m_ClientHasEventDelegate = (_INChantSREvents_ClientHasEventEventHandler)Delegate;
+                this.m_ConnectionPoint.Advise(helper, out helper.m_dwCookie);
+                helper.m_ClientHasEventDelegate = Delegate;
                 this.m_aEventSinkHelpers.Add(helper);
             }
             finally {
