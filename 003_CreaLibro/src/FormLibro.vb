@@ -741,8 +741,9 @@ Public Class FormLibro
     Dim LineaPosizioneCaret As Integer = 0
     Dim QuanteRighePerScroll As Integer = 0
     ''' <summary>
-    ''' Handles the speech engine's queued events. Code 29 moves the word highlight in FormLettura,
-    ''' 12 and 19 end the reading, and 24 marks reading as under way.
+    ''' Handles the speech engine's queued events. A word position moves the word highlight in
+    ''' FormLettura, an audio stop or done event ends the reading, and the started event marks
+    ''' reading as under way.
     ''' </summary>
     Private Sub VoceChantTTS_HasEvent(ByVal source As System.Object, ByVal e As Chant.Shared.HasEventArgs) Handles VoceChantTTS.HasEvent
 
@@ -759,7 +760,7 @@ Public Class FormLibro
             ' queue drains in arrival order. The count is taken once, before the loop.
             EventoVoce = VoceChantTTS.GetChantTTSEvent(0)
             Select Case EventoVoce.ChantCallback
-                Case 29
+                Case ChantCallback.CCTTSWordPosition
                     If My.Settings.EvidenziaParolaDuranteLettura Then
                         Indice1 = EventoVoce.Position
                         LunghezzaTesto = 0
@@ -819,9 +820,9 @@ Public Class FormLibro
                                 FormLettura.RichTextBoxLettura.SelectionFont = Carattere2
                         End Select
                     End If
-                Case 12, 19
+                Case ChantCallback.CCDAudioStop, ChantCallback.CCTTSDone
                     TerminaLettura()
-                Case 24
+                Case ChantCallback.CCTTSStarted
                     StoLeggendo = True
             End Select
             'Se c'è scrollato fuori dalla form devo fare scrollToCaret...
