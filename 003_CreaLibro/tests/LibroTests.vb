@@ -169,7 +169,7 @@ Public Class LibroTests
     Public Sub UnEventoDiFraseEvidenziaFinoAlloSpazio()
         SulloSchermo(Sub()
             Dim Libro As FormLibro = ApriLibro()
-            Campo(Libro, "_VoceChantTTS").SetNumberProperty(44, 4) ' CNPEventType: sentences
+            Campo(Libro, "_VoceChantTTS").SetNumberProperty(NSpeechKitX64Lib.ChantNumberProperty.CNPEventType, 4) ' sentences
             Tasto(Keys.L)
             Vero(Function() Evidenziata(0, 0, 6), "L'orso")
             Assert.False(Evidenziata(0, 6, 2))
