@@ -249,7 +249,7 @@ Public Class FormLibro
         End Try
     End Sub
 
-    Private Sub FormPagina_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormLibro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim PathCompletoLibroInUso As String
         ' The folder value must end with a path separator. A missing database sends the user back
         ' to the library.
