@@ -425,7 +425,7 @@ Public Class FormBiblioteca
         TimerperScansione.Interval = My.Settings.VelocitaScansione * 250
     End Sub
 
-    Private Sub TableLayoutPanel3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TableLayoutPanelPulsantieraBiblioteca.Click
+    Private Sub TableLayoutPanelPulsantieraBiblioteca_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TableLayoutPanelPulsantieraBiblioteca.Click
         If My.Settings.ModalitaInput = 0 Then
             'do il focus 
             AxImageKitThumbAnteprimaLibri.Focus()
