@@ -747,22 +747,22 @@ Public Class FormLibro
     ''' </summary>
     Private Sub VoceChantTTS_HasEvent(ByVal source As System.Object, ByVal e As Chant.Shared.HasEventArgs) Handles VoceChantTTS.HasEvent
 
-        Dim totenginecount = 0
+        Dim QuantiEventi = 0
         Dim TipoCallback As Integer
-        Dim Indice1, Indice2 As Integer
+        Dim InizioParola, RigaCaret As Integer
         Dim EventoVoce As NChantTTSEvent
         Dim LunghezzaTesto As Integer
         Dim Indice As Integer = 0
         TipoCallback = 0
-        totenginecount = VoceChantTTS.GetResourceCount(ChantSpeechResource.CSRTTSEvent, 0)
-        For Contatore = 0 To totenginecount - 1
+        QuantiEventi = VoceChantTTS.GetResourceCount(ChantSpeechResource.CSRTTSEvent, 0)
+        For Contatore = 0 To QuantiEventi - 1
             ' Always reads the event at index 0 and removes it at the end of the pass, so the
             ' queue drains in arrival order. The count is taken once, before the loop.
             EventoVoce = VoceChantTTS.GetChantTTSEvent(0)
             Select Case EventoVoce.ChantCallback
                 Case ChantCallback.CCTTSWordPosition
                     If My.Settings.EvidenziaParolaDuranteLettura Then
-                        Indice1 = EventoVoce.Position
+                        InizioParola = EventoVoce.Position
                         LunghezzaTesto = 0
                         TipoCallback = VoceChantTTS.GetNumberProperty(ChantNumberProperty.CNPEventType)
                         If TipoCallback = 4 Then 'E' una sentenza e devo analizzare le parole
@@ -788,21 +788,21 @@ Public Class FormLibro
                                     FormLettura.RichTextBoxLettura.SelectAll()
                                     FormLettura.RichTextBoxLettura.SelectionColor = My.Settings.ColoreCaratteri
                                 End If
-                                FormLettura.RichTextBoxLettura.SelectionStart = Indice1
+                                FormLettura.RichTextBoxLettura.SelectionStart = InizioParola
                                 FormLettura.RichTextBoxLettura.SelectionLength = LunghezzaTesto
                                 FormLettura.RichTextBoxLettura.SelectionColor = My.Settings.ColoreEvidenziaParole
                             Case 1
                                 If My.Settings.MantieniEvidenziatoDuranteLettura = False Then
                                     FormLettura.RichTextBoxLettura.SelectAll()
                                     FormLettura.RichTextBoxLettura.SelectionBackColor = My.Settings.ColoreSfondoTesto
-                                    FormLettura.RichTextBoxLettura.SelectionStart = Indice1
+                                    FormLettura.RichTextBoxLettura.SelectionStart = InizioParola
                                     FormLettura.RichTextBoxLettura.SelectionLength = LunghezzaTesto
                                 Else
                                     ' When the highlight is kept, the background is painted from
                                     ' the first character through the current word, so earlier
                                     ' words stay marked.
                                     FormLettura.RichTextBoxLettura.SelectionStart = 0
-                                    FormLettura.RichTextBoxLettura.SelectionLength = Indice1 + LunghezzaTesto
+                                    FormLettura.RichTextBoxLettura.SelectionLength = InizioParola + LunghezzaTesto
 
                                 End If
 
@@ -811,13 +811,13 @@ Public Class FormLibro
                                 If My.Settings.MantieniEvidenziatoDuranteLettura = False Then
                                     FormLettura.RichTextBoxLettura.SelectAll()
                                     ' Static: both fonts are made once for this form, not for every word.
-                                    Static Carattere As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
-                                    FormLettura.RichTextBoxLettura.SelectionFont = Carattere
+                                    Static CarattereNormale As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
+                                    FormLettura.RichTextBoxLettura.SelectionFont = CarattereNormale
                                 End If
-                                FormLettura.RichTextBoxLettura.SelectionStart = Indice1
+                                FormLettura.RichTextBoxLettura.SelectionStart = InizioParola
                                 FormLettura.RichTextBoxLettura.SelectionLength = LunghezzaTesto
-                                Static Carattere2 As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Underline)
-                                FormLettura.RichTextBoxLettura.SelectionFont = Carattere2
+                                Static CarattereSottolineato As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Underline)
+                                FormLettura.RichTextBoxLettura.SelectionFont = CarattereSottolineato
                         End Select
                     End If
                 Case ChantCallback.CCDAudioStop, ChantCallback.CCTTSDone
@@ -826,8 +826,8 @@ Public Class FormLibro
                     StoLeggendo = True
             End Select
             'Se c'è scrollato fuori dalla form devo fare scrollToCaret...
-            Indice2 = FormLettura.RichTextBoxLettura.GetLineFromCharIndex(FormLettura.RichTextBoxLettura.SelectionStart) + 1
-            If Indice2 >= LineaPosizioneCaret + QuanteRighePerScroll Then
+            RigaCaret = FormLettura.RichTextBoxLettura.GetLineFromCharIndex(FormLettura.RichTextBoxLettura.SelectionStart) + 1
+            If RigaCaret >= LineaPosizioneCaret + QuanteRighePerScroll Then
                 FormLettura.RichTextBoxLettura.ScrollToCaret()
                 LineaPosizioneCaret = LineaPosizioneCaret + QuanteRighePerScroll
             End If
