@@ -57,11 +57,9 @@ Public Class FormLibro
     End Sub
 
     Private Sub ControlloTastiera_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ControlloTastiera.KeyUp
-        Dim TastoPremuto As Keys
-        TastoPremuto = e.KeyCode
         ' Letter shortcuts work in every input mode, and the scanning blocks below run in addition
         ' to this Select.
-        Select Case TastoPremuto
+        Select Case e.KeyCode
             Case Keys.E
                 FormAvvio.Show()
                 Me.Close()
@@ -260,8 +258,7 @@ Public Class FormLibro
             Exit Sub
         End If
         ' Jet.OLEDB.4.0 is available only to 32-bit processes, so the program must run as x86.
-        Dim ProviderLibro As String : ProviderLibro = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & PathCompletoLibroInUso
-        My.Settings.RunTimeLibroInUsoConnectionString = ProviderLibro
+        My.Settings.RunTimeLibroInUsoConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & PathCompletoLibroInUso
         LibriTableAdapter.Fill(Me.LibroInUsoDataSet.libri)
 
         License.LicenseName = "Mario Bianchi"
@@ -272,8 +269,7 @@ Public Class FormLibro
         VoceChantTTS = New NChantTTS(Me)
         VoceChantTTS.SetStringProperty(ChantStringProperty.CSPUserAccessKey, "YOUR-SPEECHKIT-PASSWORD")
         VoceChantTTS.SetStringProperty(ChantStringProperty.CSPApplicationAccessKey, "YOUR-WAV-PASSWORD")
-        Dim ScegliVoceSetting As NChantTTSEngine = VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce)
-        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, ScegliVoceSetting.Engine)
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce).Engine)
         VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPSpeed, My.Settings.VelocitaVoce)
         VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPVolume, My.Settings.VolumeVoce)
 
@@ -850,8 +846,7 @@ Public Class FormLibro
         FormLettura.RichTextBoxLettura.SelectAll()
         FormLettura.RichTextBoxLettura.SelectionColor = My.Settings.ColoreCaratteri
         FormLettura.RichTextBoxLettura.SelectionBackColor = My.Settings.ColoreSfondoTesto
-        Dim Carattere2 As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
-        FormLettura.RichTextBoxLettura.SelectionFont = Carattere2
+        FormLettura.RichTextBoxLettura.SelectionFont = New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
         FormLettura.Visible = False
 
 
