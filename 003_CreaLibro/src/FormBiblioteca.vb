@@ -119,7 +119,6 @@ Public Class FormBiblioteca
         'SISTEMO IMPOSTAZIONI SOFTWARE
         Dim NomeFileMDB As String
         Dim RunTimeConnectionString As String
-        Dim NomeVoce As NChantTTSEngine
 
         'prima cosa prendo il percorso del MDB
         NomeFileMDB = ModuloImpostazioni.NomeFileBiblioteca
@@ -137,8 +136,7 @@ Public Class FormBiblioteca
         VoceChantTTS.SetStringProperty(ChantStringProperty.CSPUserAccessKey, "YOUR_CHANT_USER_ACCESS_KEY")
         VoceChantTTS.SetStringProperty(ChantStringProperty.CSPApplicationAccessKey, "YOUR_CHANT_APPLICATION_ACCESS_KEY")
 
-        NomeVoce = VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce)
-        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, NomeVoce.Engine)
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce).Engine)
 
         'qui imposto anche tutte le proprietà della voce TTS, velocità , volume ecc.
         VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPSpeed, My.Settings.VelocitaVoce)
