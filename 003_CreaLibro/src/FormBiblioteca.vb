@@ -364,7 +364,7 @@ Public Class FormBiblioteca
             ' start screen opens instead.
             CorrenteLibro = 0
             'quindi riprendo l'indirizzo del database
-            If Elenco_libriBindingSource.Count > 0 Then LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro.ToString.Trim)("nomeMDB_Cartella")
+            If Elenco_libriBindingSource.Count > 0 Then LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro)("nomeMDB_Cartella")
             'e lo scrivo in impostazioni
 
             My.Settings.LibroInUso = LibroDaCreare
@@ -377,9 +377,7 @@ Public Class FormBiblioteca
                     Me.Close()
                     Exit Sub
                 End If
-                ' The index is passed as a trimmed string and converted back to a row number by
-                ' the indexer.
-                LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro.ToString.Trim)("nomeMDB_Cartella")
+                LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro)("nomeMDB_Cartella")
                 My.Settings.LibroInUso = LibroDaCreare
 
             End While
