@@ -923,14 +923,14 @@ Public Class FormLibro
     Function ColoreContrasto(ByVal ColoreBase As Color) As Color
         Const ColoreNero As Integer = -16777216
         Dim ColoreCampione As Integer
-        Dim ColoreCampione2 As Integer
+        Dim ColoreComplementare As Integer
         Dim DifferenziaColore As Integer
         Dim ColoreFinale As Color
         ColoreCampione = ColoreBase.ToArgb()
         ' Xor with ColoreNero flips the alpha byte and Not flips it back, so only the RGB bits are
         ' inverted. An opaque &HFF336699 becomes &HFFCC9966.
-        ColoreCampione2 = Not (ColoreCampione Xor ColoreNero)
-        DifferenziaColore = ColoreCampione2 - ColoreCampione
+        ColoreComplementare = Not (ColoreCampione Xor ColoreNero)
+        DifferenziaColore = ColoreComplementare - ColoreCampione
         If DifferenziaColore < 0 Then
             DifferenziaColore = DifferenziaColore * -1
         End If
@@ -940,7 +940,7 @@ Public Class FormLibro
         If DifferenziaColore < 66000 Then
             ColoreFinale = Color.White
         Else
-            ColoreFinale = Color.FromArgb(ColoreCampione2)
+            ColoreFinale = Color.FromArgb(ColoreComplementare)
         End If
 
         Return ColoreFinale
