@@ -119,7 +119,6 @@ Public Class FormBiblioteca
         'SISTEMO IMPOSTAZIONI SOFTWARE
         Dim NomeFileMDB As String
         Dim RunTimeConnectionString As String
-        Dim NomeVoce As NChantTTSEngine
 
         'prima cosa prendo il percorso del MDB
         NomeFileMDB = ModuloImpostazioni.NomeFileBiblioteca
@@ -137,8 +136,7 @@ Public Class FormBiblioteca
         VoceChantTTS.SetStringProperty(ChantStringProperty.CSPUserAccessKey, "YOUR_CHANT_USER_ACCESS_KEY")
         VoceChantTTS.SetStringProperty(ChantStringProperty.CSPApplicationAccessKey, "YOUR_CHANT_APPLICATION_ACCESS_KEY")
 
-        NomeVoce = VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce)
-        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, NomeVoce.Engine)
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce).Engine)
 
         'qui imposto anche tutte le proprietà della voce TTS, velocità , volume ecc.
         VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPSpeed, My.Settings.VelocitaVoce)
@@ -366,7 +364,7 @@ Public Class FormBiblioteca
             ' start screen opens instead.
             CorrenteLibro = 0
             'quindi riprendo l'indirizzo del database
-            If Elenco_libriBindingSource.Count > 0 Then LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro.ToString.Trim)("nomeMDB_Cartella")
+            If Elenco_libriBindingSource.Count > 0 Then LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro)("nomeMDB_Cartella")
             'e lo scrivo in impostazioni
 
             My.Settings.LibroInUso = LibroDaCreare
@@ -379,9 +377,7 @@ Public Class FormBiblioteca
                     Me.Close()
                     Exit Sub
                 End If
-                ' The index is passed as a trimmed string and converted back to a row number by
-                ' the indexer.
-                LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro.ToString.Trim)("nomeMDB_Cartella")
+                LibroDaCreare = Elenco_libriBindingSource(CorrenteLibro)("nomeMDB_Cartella")
                 My.Settings.LibroInUso = LibroDaCreare
 
             End While
@@ -425,7 +421,7 @@ Public Class FormBiblioteca
         TimerperScansione.Interval = My.Settings.VelocitaScansione * 250
     End Sub
 
-    Private Sub TableLayoutPanel3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TableLayoutPanelPulsantieraBiblioteca.Click
+    Private Sub TableLayoutPanelPulsantieraBiblioteca_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TableLayoutPanelPulsantieraBiblioteca.Click
         If My.Settings.ModalitaInput = 0 Then
             'do il focus 
             AxImageKitThumbAnteprimaLibri.Focus()

@@ -57,11 +57,9 @@ Public Class FormLibro
     End Sub
 
     Private Sub ControlloTastiera_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ControlloTastiera.KeyUp
-        Dim TastoPremuto As Keys
-        TastoPremuto = e.KeyCode
         ' Letter shortcuts work in every input mode, and the scanning blocks below run in addition
         ' to this Select.
-        Select Case TastoPremuto
+        Select Case e.KeyCode
             Case Keys.E
                 FormAvvio.Show()
                 Me.Close()
@@ -249,7 +247,7 @@ Public Class FormLibro
         End Try
     End Sub
 
-    Private Sub FormPagina_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormLibro_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim PathCompletoLibroInUso As String
         ' The folder value must end with a path separator. A missing database sends the user back
         ' to the library.
@@ -260,8 +258,7 @@ Public Class FormLibro
             Exit Sub
         End If
         ' Jet.OLEDB.4.0 is available only to 32-bit processes, so the program must run as x86.
-        Dim ProviderLibro As String : ProviderLibro = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & PathCompletoLibroInUso
-        My.Settings.RunTimeLibroInUsoConnectionString = ProviderLibro
+        My.Settings.RunTimeLibroInUsoConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source= " & PathCompletoLibroInUso
         LibriTableAdapter.Fill(Me.LibroInUsoDataSet.libri)
 
         License.LicenseName = "Mario Bianchi"
@@ -272,8 +269,7 @@ Public Class FormLibro
         VoceChantTTS = New NChantTTS(Me)
         VoceChantTTS.SetStringProperty(ChantStringProperty.CSPUserAccessKey, "YOUR-SPEECHKIT-PASSWORD")
         VoceChantTTS.SetStringProperty(ChantStringProperty.CSPApplicationAccessKey, "YOUR-WAV-PASSWORD")
-        Dim ScegliVoceSetting As NChantTTSEngine = VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce)
-        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, ScegliVoceSetting.Engine)
+        VoceChantTTS.SetStringProperty(ChantStringProperty.CSPEngine, VoceChantTTS.GetChantTTSEngine(My.Settings.NumeroVoce).Engine)
         VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPSpeed, My.Settings.VelocitaVoce)
         VoceChantTTS.SetNumberProperty(ChantNumberProperty.CNPVolume, My.Settings.VolumeVoce)
 
@@ -741,27 +737,28 @@ Public Class FormLibro
     Dim LineaPosizioneCaret As Integer = 0
     Dim QuanteRighePerScroll As Integer = 0
     ''' <summary>
-    ''' Handles the speech engine's queued events. Code 29 moves the word highlight in FormLettura,
-    ''' 12 and 19 end the reading, and 24 marks reading as under way.
+    ''' Handles the speech engine's queued events. A word position moves the word highlight in
+    ''' FormLettura, an audio stop or done event ends the reading, and the started event marks
+    ''' reading as under way.
     ''' </summary>
     Private Sub VoceChantTTS_HasEvent(ByVal source As System.Object, ByVal e As Chant.Shared.HasEventArgs) Handles VoceChantTTS.HasEvent
 
-        Dim totenginecount = 0
+        Dim QuantiEventi = 0
         Dim TipoCallback As Integer
-        Dim Indice1, Indice2 As Integer
+        Dim InizioParola, RigaCaret As Integer
         Dim EventoVoce As NChantTTSEvent
         Dim LunghezzaTesto As Integer
         Dim Indice As Integer = 0
         TipoCallback = 0
-        totenginecount = VoceChantTTS.GetResourceCount(ChantSpeechResource.CSRTTSEvent, 0)
-        For Contatore = 0 To totenginecount - 1
+        QuantiEventi = VoceChantTTS.GetResourceCount(ChantSpeechResource.CSRTTSEvent, 0)
+        For Contatore = 0 To QuantiEventi - 1
             ' Always reads the event at index 0 and removes it at the end of the pass, so the
             ' queue drains in arrival order. The count is taken once, before the loop.
             EventoVoce = VoceChantTTS.GetChantTTSEvent(0)
             Select Case EventoVoce.ChantCallback
-                Case 29
+                Case ChantCallback.CCTTSWordPosition
                     If My.Settings.EvidenziaParolaDuranteLettura Then
-                        Indice1 = EventoVoce.Position
+                        InizioParola = EventoVoce.Position
                         LunghezzaTesto = 0
                         TipoCallback = VoceChantTTS.GetNumberProperty(ChantNumberProperty.CNPEventType)
                         If TipoCallback = 4 Then 'E' una sentenza e devo analizzare le parole
@@ -787,21 +784,21 @@ Public Class FormLibro
                                     FormLettura.RichTextBoxLettura.SelectAll()
                                     FormLettura.RichTextBoxLettura.SelectionColor = My.Settings.ColoreCaratteri
                                 End If
-                                FormLettura.RichTextBoxLettura.SelectionStart = Indice1
+                                FormLettura.RichTextBoxLettura.SelectionStart = InizioParola
                                 FormLettura.RichTextBoxLettura.SelectionLength = LunghezzaTesto
                                 FormLettura.RichTextBoxLettura.SelectionColor = My.Settings.ColoreEvidenziaParole
                             Case 1
                                 If My.Settings.MantieniEvidenziatoDuranteLettura = False Then
                                     FormLettura.RichTextBoxLettura.SelectAll()
                                     FormLettura.RichTextBoxLettura.SelectionBackColor = My.Settings.ColoreSfondoTesto
-                                    FormLettura.RichTextBoxLettura.SelectionStart = Indice1
+                                    FormLettura.RichTextBoxLettura.SelectionStart = InizioParola
                                     FormLettura.RichTextBoxLettura.SelectionLength = LunghezzaTesto
                                 Else
                                     ' When the highlight is kept, the background is painted from
                                     ' the first character through the current word, so earlier
                                     ' words stay marked.
                                     FormLettura.RichTextBoxLettura.SelectionStart = 0
-                                    FormLettura.RichTextBoxLettura.SelectionLength = Indice1 + LunghezzaTesto
+                                    FormLettura.RichTextBoxLettura.SelectionLength = InizioParola + LunghezzaTesto
 
                                 End If
 
@@ -810,23 +807,23 @@ Public Class FormLibro
                                 If My.Settings.MantieniEvidenziatoDuranteLettura = False Then
                                     FormLettura.RichTextBoxLettura.SelectAll()
                                     ' Static: both fonts are made once for this form, not for every word.
-                                    Static Carattere As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
-                                    FormLettura.RichTextBoxLettura.SelectionFont = Carattere
+                                    Static CarattereNormale As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
+                                    FormLettura.RichTextBoxLettura.SelectionFont = CarattereNormale
                                 End If
-                                FormLettura.RichTextBoxLettura.SelectionStart = Indice1
+                                FormLettura.RichTextBoxLettura.SelectionStart = InizioParola
                                 FormLettura.RichTextBoxLettura.SelectionLength = LunghezzaTesto
-                                Static Carattere2 As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Underline)
-                                FormLettura.RichTextBoxLettura.SelectionFont = Carattere2
+                                Static CarattereSottolineato As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Underline)
+                                FormLettura.RichTextBoxLettura.SelectionFont = CarattereSottolineato
                         End Select
                     End If
-                Case 12, 19
+                Case ChantCallback.CCDAudioStop, ChantCallback.CCTTSDone
                     TerminaLettura()
-                Case 24
+                Case ChantCallback.CCTTSStarted
                     StoLeggendo = True
             End Select
             'Se c'è scrollato fuori dalla form devo fare scrollToCaret...
-            Indice2 = FormLettura.RichTextBoxLettura.GetLineFromCharIndex(FormLettura.RichTextBoxLettura.SelectionStart) + 1
-            If Indice2 >= LineaPosizioneCaret + QuanteRighePerScroll Then
+            RigaCaret = FormLettura.RichTextBoxLettura.GetLineFromCharIndex(FormLettura.RichTextBoxLettura.SelectionStart) + 1
+            If RigaCaret >= LineaPosizioneCaret + QuanteRighePerScroll Then
                 FormLettura.RichTextBoxLettura.ScrollToCaret()
                 LineaPosizioneCaret = LineaPosizioneCaret + QuanteRighePerScroll
             End If
@@ -849,8 +846,7 @@ Public Class FormLibro
         FormLettura.RichTextBoxLettura.SelectAll()
         FormLettura.RichTextBoxLettura.SelectionColor = My.Settings.ColoreCaratteri
         FormLettura.RichTextBoxLettura.SelectionBackColor = My.Settings.ColoreSfondoTesto
-        Dim Carattere2 As New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
-        FormLettura.RichTextBoxLettura.SelectionFont = Carattere2
+        FormLettura.RichTextBoxLettura.SelectionFont = New Font(FormLettura.RichTextBoxLettura.Font, FontStyle.Regular)
         FormLettura.Visible = False
 
 
@@ -927,14 +923,14 @@ Public Class FormLibro
     Function ColoreContrasto(ByVal ColoreBase As Color) As Color
         Const ColoreNero As Integer = -16777216
         Dim ColoreCampione As Integer
-        Dim ColoreCampione2 As Integer
+        Dim ColoreComplementare As Integer
         Dim DifferenziaColore As Integer
         Dim ColoreFinale As Color
         ColoreCampione = ColoreBase.ToArgb()
         ' Xor with ColoreNero flips the alpha byte and Not flips it back, so only the RGB bits are
         ' inverted. An opaque &HFF336699 becomes &HFFCC9966.
-        ColoreCampione2 = Not (ColoreCampione Xor ColoreNero)
-        DifferenziaColore = ColoreCampione2 - ColoreCampione
+        ColoreComplementare = Not (ColoreCampione Xor ColoreNero)
+        DifferenziaColore = ColoreComplementare - ColoreCampione
         If DifferenziaColore < 0 Then
             DifferenziaColore = DifferenziaColore * -1
         End If
@@ -944,7 +940,7 @@ Public Class FormLibro
         If DifferenziaColore < 66000 Then
             ColoreFinale = Color.White
         Else
-            ColoreFinale = Color.FromArgb(ColoreCampione2)
+            ColoreFinale = Color.FromArgb(ColoreComplementare)
         End If
 
         Return ColoreFinale
