@@ -53,15 +53,15 @@ Public Class FormBiblioteca
     End Sub
     Public Shared Function CreaCursore(ByVal bmp As Bitmap, _
       ByVal xHotSpot As Integer, ByVal yHotSpot As Integer) As Cursor
-        Dim tmp As New IconInfo()
+        Dim InfoCursore As New IconInfo()
         ' GetIconInfo copies the icon's mask and colour bitmaps. Setting fIcon to False below
         ' makes CreateIconIndirect build a cursor that uses the given hotspot instead of the icon
         ' centre.
-        InfoIcona(bmp.GetHicon(), tmp)
-        tmp.xHotspot = xHotSpot
-        tmp.yHotspot = yHotSpot
-        tmp.fIcon = False
-        Return New Cursor(Icona(tmp))
+        InfoIcona(bmp.GetHicon(), InfoCursore)
+        InfoCursore.xHotspot = xHotSpot
+        InfoCursore.yHotspot = yHotSpot
+        InfoCursore.fIcon = False
+        Return New Cursor(Icona(InfoCursore))
     End Function
     Private Sub ControlloTastiera_KeyUp(ByVal sender As Object, _
    ByVal e As System.Windows.Forms.KeyEventArgs) _

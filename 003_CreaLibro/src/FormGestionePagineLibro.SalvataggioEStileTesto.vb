@@ -34,13 +34,13 @@ Partial Public Class FormGestionePagineLibro
 	'Funzione che crea un cursore sotto windows a partire da un bitmap
 	'------------------------------------------------------------------------------
 	Public Shared Function CreaCursore(ByVal bmp As Bitmap, ByVal xHotSpot As Integer, ByVal yHotSpot As Integer) As Cursor
-		Dim ii As IconInfo = New IconInfo()
-		InfoIcona(bmp.GetHicon, ii)
-		ii.xHotspot = xHotSpot
-		ii.yHotspot = yHotSpot
+		Dim InfoCursore As IconInfo = New IconInfo()
+		InfoIcona(bmp.GetHicon, InfoCursore)
+		InfoCursore.xHotspot = xHotSpot
+		InfoCursore.yHotspot = yHotSpot
 		' fIcon = False makes the icon info describe a cursor, so the hotspot fields take effect.
-		ii.fIcon = False
-		Return New Cursor(Icona(ii))
+		InfoCursore.fIcon = False
+		Return New Cursor(Icona(InfoCursore))
 	End Function
 
 

@@ -188,16 +188,16 @@ Public Class FormLibro
     End Sub
 
     ''' <summary>
-    ''' GetIconInfo copies the icon parts into tmp, and fIcon = False makes CreateIconIndirect build
+    ''' GetIconInfo copies the icon parts into InfoCursore, and fIcon = False makes CreateIconIndirect build
     ''' a cursor. Its hotspot is (xHotSpot, yHotSpot) pixels from the top-left.
     ''' </summary>
     Public Shared Function CreaCursore(bmp As Bitmap, xHotSpot As Integer, yHotSpot As Integer) As Cursor
-        Dim tmp As New IconInfo()
-        InfoIcona(bmp.GetHicon(), tmp)
-        tmp.xHotspot = xHotSpot
-        tmp.yHotspot = yHotSpot
-        tmp.fIcon = False
-        Return New Cursor(Icona(tmp))
+        Dim InfoCursore As New IconInfo()
+        InfoIcona(bmp.GetHicon(), InfoCursore)
+        InfoCursore.xHotspot = xHotSpot
+        InfoCursore.yHotspot = yHotSpot
+        InfoCursore.fIcon = False
+        Return New Cursor(Icona(InfoCursore))
     End Function
 
     Private Sub FormLibro_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated

@@ -78,12 +78,12 @@ Public Class FormVideo
     ''' point is the given hotspot pixel.
     ''' </summary>
     Shared Function CreaCursore(ByVal bmp As Bitmap, ByVal xHotSpot As Integer, ByVal yHotSpot As Integer) As Cursor
-        Dim tmp As New IconInfo
-        InfoIcona(bmp.GetHicon(), tmp)
-        tmp.xHotspot = xHotSpot
-        tmp.yHotspot = yHotSpot
-        tmp.fIcon = False
-        Return New Cursor(Icona(tmp))
+        Dim InfoCursore As New IconInfo
+        InfoIcona(bmp.GetHicon(), InfoCursore)
+        InfoCursore.xHotspot = xHotSpot
+        InfoCursore.yHotspot = yHotSpot
+        InfoCursore.fIcon = False
+        Return New Cursor(Icona(InfoCursore))
     End Function
 
     'Controllo tastiera generale
